@@ -1,0 +1,4 @@
+Partial Class editTroubleForm
+    Inherits System.Windows.Forms.Form
+
+End Class
