@@ -41,8 +41,9 @@ Public Class ClassSearch
         Dim pro As System.Diagnostics.Process
         On Error GoTo 888
         ' This is plain concatenation, so ixnonorFilesDir must end with a path separator. The file
-        ' opens in the program associated with its extension.
-        pro = Process.Start(ixnonorFilesDir & fileName)
+        ' opens in the program associated with its extension; the backslashes the program joins
+        ' paths with become the system's separator, so the opener gets the real path.
+        pro = Process.Start(Replace(ixnonorFilesDir & fileName, "\", IO.Path.DirectorySeparatorChar))
 
         Exit Sub
 
@@ -55,7 +56,7 @@ Public Class ClassSearch
         Dim pro As System.Diagnostics.Process
         On Error GoTo 888
         ' fileName is started as given, without the ixnonorFilesDir prefix.
-        pro = Process.Start(fileName)
+        pro = Process.Start(Replace(fileName, "\", IO.Path.DirectorySeparatorChar))
         Exit Sub
 
 888:

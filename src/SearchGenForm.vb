@@ -9,6 +9,7 @@ Public Class SearchGenForm
 
     Dim docIds As String
     Dim abort As Boolean = False
+    Dim sep As String = ";" & Chr(30)
 
     Private Sub gSearchForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The form is laid out for zoom 1 and resized only when the current zoom differs.

@@ -352,7 +352,7 @@ err_:
             month = arr(Val(Mid(xs, 5, 2)))
             date_ = Mid(xs, 7, 2)
             time = Mid(xs, 9, 6)
-            getS = year & month & date_ & " " & TimeString
+            getS = year & month & date_ & " " & Format(Val(time), "00\:00\:00")
         End Function
         ''' <summary>
         ''' Modes 0 to 3 give name or full name, optionally prefixed with docId. Any other mode

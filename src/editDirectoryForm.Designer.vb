@@ -129,6 +129,7 @@ Partial Class editDirectoryForm
         Me.restrictedList.ItemHeight = 15
         Me.restrictedList.Location = New System.Drawing.Point(466, 138)
         Me.restrictedList.Name = "restrictedList"
+        Me.restrictedList.SelectionMode = System.Windows.Forms.SelectionMode.MultiExtended
         Me.restrictedList.Size = New System.Drawing.Size(297, 304)
         Me.restrictedList.TabIndex = 212
         '

@@ -239,6 +239,7 @@ err_:
         End If
         ' Folders that no longer exist are marked by selecting them and then removed by the loop
         ' below.
+        restrictedList.ClearSelected()
         For c As Integer = 0 To restrictedList.Items.Count - 1
             If Not System.IO.Directory.Exists(ixnonorFilesDir & restrictedList.Items(c)) Then
                 restrictedList.SetSelected(c, True)

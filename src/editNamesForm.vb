@@ -270,7 +270,7 @@ Public Class editNamesForm
                     MsgBox("Update discontinued.")
                     cancelSearchButton.Enabled = False
                     messageLabel.Text = ""
-                    Exit Sub
+                    GoTo 777
                 End If
             Next
         End If
@@ -306,7 +306,7 @@ Public Class editNamesForm
             MsgBox("Update discontinued.")
             cancelSearchButton.Enabled = False
             messageLabel.Text = ""
-            Exit Sub
+            GoTo 777
         End If
 
         '' get subdirectories
@@ -491,6 +491,7 @@ Public Class editNamesForm
 
         MsgBox(message & vbNewLine & "Current Selections cleared.")
 
+777:
         messageLabel.Text = ""
         messageLabel.Visible = False
         cancelSearchButton.Enabled = False

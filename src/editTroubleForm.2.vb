@@ -5,7 +5,6 @@ Imports System.IO
 Imports System.Data.OleDb
 Imports System.DBNull
 Imports System.Object
-Imports System.String
 Imports Microsoft.VisualBasic.Compatibility
 Imports System.Reflection.MethodBase
 
@@ -482,9 +481,9 @@ Partial Public Class editTroubleForm
                     If abstractCombo.SelectedIndex = 0 Then
                         daRow2.Item("abstract") = daRow.Item("abstract")
                     Else 'append
-                        ' Appending joins the existing target text and the source text with
-                        ' Chr(10) followed by Chr(13), in that order.
-                        daRow2.Item("abstract") = daRow2.Item("abstract") & Chr(10) & Chr(13) & daRow.Item("abstract")
+                        ' Appending joins the existing target text and the source text with a
+                        ' line break.
+                        daRow2.Item("abstract") = daRow2.Item("abstract") & Chr(13) & Chr(10) & daRow.Item("abstract")
                     End If
                     If updateCheck.Checked Then
                         ' The stamp is stored as a number, so getDateTimeString must return

@@ -145,7 +145,7 @@ Public Class excludeDForm
         Dim cmd As New OleDb.OleDbCommand("update texcludeD set folderName=? where folderId=" & folderId, con)
         cmd.Parameters.AddWithValue("@folderName", newFolderText.Text)
         cmd.ExecuteNonQuery()
-        externalFolderName = newFolderText.Text
+        mySearchExcludeFolderName = newFolderText.Text
         cmd.Dispose()
         updatelist()
         Exit Sub

@@ -146,7 +146,7 @@ errorHandler:
             folderId, con)
         cmd.Parameters.AddWithValue("@folderName", newFolderText.Text)
         cmd.ExecuteNonQuery()
-        externalFolderName = newFolderText.Text
+        ixnonorFolderName = newFolderText.Text
         cmd.Dispose()
 
         updatelist()

@@ -225,7 +225,7 @@ err_Renamed:
 
             ' The first row read for a name puts that name into fileList. Every later row with the
             ' same name adds its docId to deleteList.
-            If fileList.FindString(CType(readerx.Item("fileFullName"), String)) >= 0 Then
+            If fileList.FindStringExact(CType(readerx.Item("fileFullName"), String)) >= 0 Then
                 deleteList.Items.Add(readerx.Item("docId"))
             Else
                 fileList.Items.Add(readerx.Item("fileFullName"))

@@ -35,6 +35,7 @@ Partial Public Class houseKeep2Form
 
   Private WithEvents tboxes As New List(Of TextBox)
   Dim selectedColorIndex As Integer = -1
+  Dim maxId As Long
 
   Public Sub New()
     InitializeComponent()

@@ -153,7 +153,7 @@ Public Class includeDForm
         Dim cmd As New OleDbCommand("update tIncludeD set folderName=? where folderId=" & folderId, con)
         cmd.Parameters.AddWithValue("@folderName", newFolderText.Text)
         cmd.ExecuteNonQuery()
-        externalFolderName = newFolderText.Text
+        mySearchFolderName = newFolderText.Text
         cmd.Dispose()
 
         updatelist()

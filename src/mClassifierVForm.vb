@@ -532,12 +532,12 @@ ErrorHandler:
                             temnewIndexString = temnewIndexString & temtemSplitedLabel(i)
                         End If
                     Next i
-                    ' A list emptied by the removal is stored as "0", the same as the single-id
-                    ' case. For example, ",3,7," with 7 removed gives "3", while ",7," gives "0".
+                    ' The list keeps its wrapping commas, and a list emptied by the removal holds
+                    ' "0". For example, ",3,7," with 7 removed gives ",3,", while ",7," gives ",0,".
                     If (Len(temnewIndexString) = 0) Then
                         temnewIndexString = "0"
                     End If
-                    temrow(temIndexName) = temnewIndexString
+                    temrow(temIndexName) = "," & temnewIndexString & ","
                 Next
                 myadapter.Update(dstRows, "tIndex")
             End If

@@ -103,10 +103,8 @@ Module Module1
             ' users or directories. Type 2 and above get neither.
             If userType < 2 Then TopForm.indexDocsToolStripMenuItem.Enabled = True
             If userType < 2 Then .MaintainItem.Enabled = True
-            If userType = 1 Then
-                .MaintainUsersToolStripMenuItem.Enabled = False
-                .SpecifyDirectoriesToolStripMenuItem.Enabled = False
-            End If
+            .MaintainUsersToolStripMenuItem.Enabled = userType <> 1
+            .SpecifyDirectoriesToolStripMenuItem.Enabled = userType <> 1
             .ZoomToolStripMenuItem.Enabled = True
             .HelpToolStripMenuItem.Enabled = True
             .mmToolStripMenuItem.Enabled = True
@@ -993,8 +991,8 @@ Module Module1
 
     ''' <summary>
     ''' currentFiles and currentSelection are parallel lists, so item n in one is item n in the
-    ''' other. The entry is removed from currentSelection first, by the selected index, because
-    ''' removing from currentFiles shifts the selection.
+    ''' other. Both are cut by index, from the highest selected index down, so each removal leaves
+    ''' the lower selected indices in place.
     ''' </summary>
     Public Sub removeDoc(ByRef currentFiles As ListBox)
         On Error GoTo 888
@@ -1004,10 +1002,10 @@ Module Module1
             MsgBox("No File selected.")
             Exit Sub
         End If
-        While currentFiles.SelectedItems.Count() > 0
-            currentSelection.Items.RemoveAt(currentFiles.SelectedIndices.Item(0))
-            currentFiles.Items.Remove(currentFiles.SelectedItems.Item(0))
-        End While
+        For i As Integer = currentFiles.SelectedIndices.Count - 1 To 0 Step -1
+            currentSelection.Items.RemoveAt(currentFiles.SelectedIndices.Item(i))
+            currentFiles.Items.RemoveAt(currentFiles.SelectedIndices.Item(i))
+        Next
         Exit Sub
 888:
         MsgBox("Module1:RemoveDoc::" & Err.Description)

@@ -54,8 +54,38 @@ Friend Structure FILTERREGION
 End Structure
 
 
+''' <summary>
+''' ulKind 0 names the property by lpwstr, 1 by propid; both share the one pointer-sized slot.
+''' </summary>
+Public Structure PROPSPEC
+    Public ulKind As Integer
+    Public propidOrName As IntPtr
+End Structure
+
 Public Structure FULLPROPSPEC
     Public guidPropSet As Guid
     Public psProperty As PROPSPEC
+End Structure
+
+''' <summary>
+''' Members must stay in the native slot order. Each returns the filter's SCODE.
+''' </summary>
+<Runtime.InteropServices.InterfaceType(Runtime.InteropServices.ComInterfaceType.InterfaceIsIUnknown), Runtime.InteropServices.ComImport(), Runtime.InteropServices.ComVisible(False), Runtime.InteropServices.Guid("89BCB740-6119-101A-BCB7-00DD010655AF")> Friend Interface IFilter
+    <Runtime.InteropServices.PreserveSig()> Function Init(ByVal grfFlags As IFILTER_INIT, ByVal cAttributes As Integer, <Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.LPArray)> ByVal aAttributes As FULLPROPSPEC(), ByRef pdwFlags As IFILTER_FLAGS) As Integer
+    <Runtime.InteropServices.PreserveSig()> Function GetChunk(ByRef pStat As STAT_CHUNK) As Integer
+    <Runtime.InteropServices.PreserveSig()> Function GetText(ByRef pcwcBuffer As Integer, <Runtime.InteropServices.Out(), Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.LPArray, ArraySubType:=Runtime.InteropServices.UnmanagedType.U2)> ByVal awcBuffer As Char()) As Integer
+    <Runtime.InteropServices.PreserveSig()> Function GetValue(ByRef ppPropValue As IntPtr) As Integer
+    <Runtime.InteropServices.PreserveSig()> Function BindRegion(ByVal origPos As FILTERREGION, ByRef riid As Guid, ByRef ppunk As IntPtr) As Integer
+End Interface
+
+Friend Structure STAT_CHUNK
+    Public idChunk As Integer
+    Public breakType As CHUNK_BREAKTYPE
+    Public flags As CHUNKSTATE
+    Public locale As Integer
+    Public attribute As FULLPROPSPEC
+    Public idChunkSource As Integer
+    Public cwcStartSource As Integer
+    Public cwcLenSource As Integer
 End Structure
 End Namespace

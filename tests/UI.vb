@@ -1,0 +1,119 @@
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' Runs a test on its own thread with fresh data files and fresh default form instances, answers
+''' the program's message boxes and dialogs, and records what the message boxes said. The program
+''' keeps its data beside its start file (Application.StartupPath); under the test run that is the
+''' folder of the test host, which each test fills and empties again.
+''' </summary>
+Public Module UI
+    Public Messages As New List(Of String)
+    Public Answers As New Queue(Of MsgBoxResult)
+    ''' <summary>Actions run on a dialog (by form Name) once it is shown modally.</summary>
+    Public OnDialog As New Dictionary(Of String, Action(Of Form))
+
+    Friend ReadOnly Property Forms As Ixnonor.My.MyProject.MyForms
+        Get
+            Return Ixnonor.My.MyProject.Forms
+        End Get
+    End Property
+
+    Public ReadOnly Property Home As String
+        Get
+            Return Application.StartupPath
+        End Get
+    End Property
+
+    Public Sub RunUI(ByVal body As Action)
+        Dim failure As Exception = Nothing
+        Dim t As New Thread(Sub()
+                                Dim answerTimer As New Windows.Forms.Timer With {.Interval = 40}
+                                AddHandler answerTimer.Tick, AddressOf answer
+                                Try
+                                    answerTimer.Start()
+                                    body()
+                                Catch ex As Exception
+                                    failure = ex
+                                Finally
+                                    answerTimer.Stop()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                        f.Dispose()
+                                    Next
+                                    If con IsNot Nothing Then con.Close()
+                                    If cnTop IsNot Nothing Then cnTop.Close()
+                                End Try
+                            End Sub)
+        t.SetApartmentState(ApartmentState.STA)
+        resetData()
+        Try
+            t.Start()
+            t.Join()
+        Finally
+            removeData()
+        End Try
+        If failure IsNot Nothing Then Throw New Exception(failure.Message & vbCrLf & String.Join(vbCrLf, Messages), failure)
+    End Sub
+
+    Private Sub answer(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                f.DialogResult = If(Answers.Count > 0, CType(Answers.Dequeue(), DialogResult), DialogResult.OK)
+                f.Close()
+            ElseIf f.Modal AndAlso f.Visible AndAlso OnDialog.ContainsKey(f.Name) Then
+                Dim act As Action(Of Form) = OnDialog(f.Name)
+                OnDialog.Remove(f.Name)
+                act(f)
+            End If
+        Next
+    End Sub
+
+    Private Sub resetData()
+        Messages.Clear()
+        Answers.Clear()
+        OnDialog.Clear()
+        removeData()
+        For Each d As String In {"database/Production", "database/blankIxnonor", "database/keywords", "IxnonorFiles"}
+            IO.Directory.CreateDirectory(IO.Path.Combine(Home, d))
+        Next
+        IO.File.WriteAllText(IO.Path.Combine(Home, "database/blankIxnonor/IxnonorLogFile.txt"), "")
+        sqlite("ixnonorTop.accdb", "ixnonorTop.sql")
+        sqlite("database/Production/ixnonor.accdb", "ixnonor.sql")
+        sqlite("database/blankIxnonor/ixnonor.accdb", "ixnonor.sql")
+    End Sub
+
+    Private Sub removeData()
+        For Each d As String In {"database", "IxnonorFiles"}
+            If IO.Directory.Exists(IO.Path.Combine(Home, d)) Then IO.Directory.Delete(IO.Path.Combine(Home, d), True)
+        Next
+        IO.File.Delete(IO.Path.Combine(Home, "ixnonorTop.accdb"))
+    End Sub
+
+    Private Sub sqlite(ByVal file As String, ByVal script As String)
+        Dim scripts As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "sql")
+        Dim p As Process = Process.Start(New ProcessStartInfo("sqlite3", """" & IO.Path.Combine(Home, file) & """ "".read " & IO.Path.Combine(scripts, script) & """") With {.UseShellExecute = False})
+        p.WaitForExit()
+    End Sub
+
+    ''' <summary>The program's start: topForm shows loginForm, whose evaluation prompt is answered No.</summary>
+    Public Sub StartProgram()
+        Answers.Enqueue(MsgBoxResult.No)
+        Forms.topForm.Show()
+    End Sub
+
+    Public Sub Login(ByVal loginId As String, ByVal password As String)
+        Forms.loginForm.loginIDtext.Text = loginId
+        Forms.loginForm.passwordText.Text = password
+        Forms.loginForm.loginButton.PerformClick()
+    End Sub
+
+    ''' <summary>Runs pending events for a while, so timers and late paints happen.</summary>
+    Public Sub Pump(Optional ByVal ms As Integer = 200)
+        Dim until As Date = Now.AddMilliseconds(ms)
+        While Now < until
+            Application.DoEvents()
+            Thread.Sleep(10)
+        End While
+    End Sub
+End Module
