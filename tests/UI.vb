@@ -1,6 +1,8 @@
 Imports System.Reflection
 Imports System.Threading
 
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Runs a test on its own thread with fresh data files and fresh default form instances, answers
 ''' the program's message boxes and dialogs, and records what the message boxes said. The program
@@ -107,6 +109,27 @@ Public Module UI
         Forms.loginForm.passwordText.Text = password
         Forms.loginForm.loginButton.PerformClick()
     End Sub
+
+    ''' <summary>Writes a file of the library (IxnonorFiles), path relative to it with "/".</summary>
+    Public Sub AddFile(ByVal relativeName As String, ByVal text As String)
+        Dim path As String = IO.Path.Combine(Home, "IxnonorFiles", relativeName)
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(path))
+        IO.File.WriteAllText(path, text)
+    End Sub
+
+    ''' <summary>Index > Copy Files & Update Ixnonor, then Update IXNONOR.</summary>
+    Public Sub UpdateIxnonor()
+        Forms.topForm.go31()
+        Forms.editNamesForm.updateIxnonorButton.PerformClick()
+    End Sub
+
+    ''' <summary>Runs SQL on the library database with the sqlite3 command; rows by line, columns by "|".</summary>
+    Public Function Db(ByVal sql As String) As String
+        Dim p As Process = Process.Start(New ProcessStartInfo("sqlite3", """" & IO.Path.Combine(Home, "database/Production/ixnonor.accdb") & """ """ & sql.Replace("""", "\""") & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim output As String = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return output.Trim()
+    End Function
 
     ''' <summary>Runs pending events for a while, so timers and late paints happen.</summary>
     Public Sub Pump(Optional ByVal ms As Integer = 200)
