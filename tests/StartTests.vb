@@ -41,4 +41,15 @@ Public Class StartTests
                   Assert.Equal("Insufficent Login Information.", Messages.Last())
               End Sub)
     End Sub
+
+    Public Shared Sub QuitWithoutPendingMoves()
+        StartProgram()
+        Login("IXNONOR", "ixnonor")
+        Forms.topForm.QuitToolStripMenuItem.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub QuitEndsTheProgram()
+        Assert.StartsWith("Evaluation copy.", RunEnding("StartTests.QuitWithoutPendingMoves"))
+    End Sub
 End Class

@@ -14,6 +14,7 @@ Public Module UI
     Public Answers As New Queue(Of MsgBoxResult)
     ''' <summary>Actions run on a dialog (by form Name) once it is shown modally.</summary>
     Public OnDialog As New Dictionary(Of String, Action(Of Form))
+    Private childRun As Boolean = False
 
     Friend ReadOnly Property Forms As Ixnonor.My.MyProject.MyForms
         Get
@@ -52,7 +53,7 @@ Public Module UI
             t.Start()
             t.Join()
         Finally
-            removeData()
+            If Not childRun Then removeData()
         End Try
         If failure IsNot Nothing Then Throw New Exception(failure.Message & vbCrLf & String.Join(vbCrLf, Messages), failure)
     End Sub
@@ -61,6 +62,7 @@ Public Module UI
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
             If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
                 Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                If childRun Then IO.File.AppendAllText(IO.Path.Combine(Home, "messages.txt"), Messages.Last() & vbLf)
                 f.DialogResult = If(Answers.Count > 0, CType(Answers.Dequeue(), DialogResult), DialogResult.OK)
                 f.Close()
             ElseIf f.Modal AndAlso f.Visible AndAlso OnDialog.ContainsKey(f.Name) Then
@@ -69,6 +71,28 @@ Public Module UI
                 act(f)
             End If
         Next
+    End Sub
+
+    ''' <summary>
+    ''' A job that ends with End ends the process, so it runs in a child process: the test assembly
+    ''' started by mono with the name of a Shared Sub ("Class.Sub"), whose data and messages.txt lie
+    ''' beside the test assembly. Returns the child's messages; the child must end through End.
+    ''' </summary>
+    Public Function RunEnding(ByVal scenario As String) As String
+        Dim folder As String = AppDomain.CurrentDomain.BaseDirectory
+        Dim p As Process = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(folder, "Ixnonor.Tests.exe") & """ " & scenario) With {.UseShellExecute = False})
+        If Not p.WaitForExit(120000) Then p.Kill()
+        Assert.Equal(0, p.ExitCode)
+        Return IO.File.ReadAllText(IO.Path.Combine(folder, "messages.txt"))
+    End Function
+
+    Public Sub Main(ByVal args() As String)
+        childRun = True
+        Dim names() As String = args(0).Split("."c)
+        Dim scenario As MethodInfo = GetType(UI).Assembly.GetType("Ixnonor.Tests." & names(0)).GetMethod(names(1))
+        IO.File.WriteAllText(IO.Path.Combine(Home, "messages.txt"), "")
+        RunUI(Sub() scenario.Invoke(Nothing, Nothing))
+        Environment.Exit(2)
     End Sub
 
     Private Sub resetData()
