@@ -41,9 +41,9 @@ Public Class ClassSearch
         Dim pro As System.Diagnostics.Process
         On Error GoTo 888
         ' This is plain concatenation, so ixnonorFilesDir must end with a path separator. The file
-        ' opens in the program associated with its extension; the backslashes the program joins
-        ' paths with become the system's separator, so the opener gets the real path.
-        pro = Process.Start(Replace(ixnonorFilesDir & fileName, "\", IO.Path.DirectorySeparatorChar))
+        ' opens in the program associated with its extension. Mono does not hand a document to
+        ' the desktop's opener, so off Windows xdg-open is started with the real path.
+        If IO.Path.DirectorySeparatorChar = "\" Then pro = Process.Start(ixnonorFilesDir & fileName) Else pro = Process.Start("xdg-open", """" & Replace(ixnonorFilesDir & fileName, "\", "/") & """")
 
         Exit Sub
 
@@ -55,8 +55,9 @@ Public Class ClassSearch
 
         Dim pro As System.Diagnostics.Process
         On Error GoTo 888
-        ' fileName is started as given, without the ixnonorFilesDir prefix.
-        pro = Process.Start(Replace(fileName, "\", IO.Path.DirectorySeparatorChar))
+        ' fileName is started as given, without the ixnonorFilesDir prefix (off Windows through
+        ' xdg-open, as in viewFile).
+        If IO.Path.DirectorySeparatorChar = "\" Then pro = Process.Start(fileName) Else pro = Process.Start("xdg-open", """" & Replace(fileName, "\", "/") & """")
         Exit Sub
 
 888:
@@ -85,9 +86,9 @@ Public Class ClassSearch
                 For i = 0 To selectedList.Items.Count - 1
                     Dim currentSelection2 As ClassData.fileClassFileName = selectedList.Items(i)
 
-                    ' FindString matches by prefix, so an item is skipped when any selected
-                    ' entry's text begins with its text.
-                    flagFound = currentSelection.FindString(currentSelection2.toString)
+                    ' An exact match: a prefix match (FindString) would skip "a.txt" when the
+                    ' selection holds "a.txt.txt".
+                    flagFound = currentSelection.FindStringExact(currentSelection2.toString)
                     If flagFound < 0 Then
                         currentSelection.Items.Add(currentSelection2)
                     End If

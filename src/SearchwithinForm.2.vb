@@ -438,7 +438,7 @@ Partial Public Class SearchwithinForm
             End If
         End If
         If sizeCheck.Checked Then
-            sizeOfFile = CDbl(fileName.getlength())
+            If Not realTime Then sizeOfFile = CDbl(fileName.getlength())
             If sizeCombo1.SelectedIndex = 0 Then
                 ' The chosen size is read as kilobytes. For example 100 gives 102400 bytes.
                 If sizeOfFile >= sizeCombo2.SelectedItem.ToString * 1024 Then

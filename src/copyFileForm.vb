@@ -85,8 +85,8 @@ err_:
                 Else
                     sourcefile = ixnonorFilesDir + Me.sourceFileList.Items.Item(i).ToString
                 End If
-                ' The last token is the file name, e.g. "D:\docs\a.doc" gives "a.doc".
-                Dim tokens() As String = Split(sourcefile, "\")
+                ' The last token is the file name, e.g. "D:\docs\a.doc" or "/docs/a.doc" gives "a.doc".
+                Dim tokens() As String = Split(Replace(sourcefile, "/", "\"), "\")
                 Dim targetfile As String = Me.targetPathText.Text + tokens(UBound(tokens))
 
                 If File.Exists(sourcefile) Then

@@ -126,11 +126,11 @@ err_:
                 MsgBox("Top Directory cannot be selected. It is by default selected.")
                 Return
             Else
-                dirString = Folder.FullName
+                dirString = Replace(Folder.FullName, IO.Path.DirectorySeparatorChar, "\")
                 ' Only the first occurrence of the base folder is removed, ignoring case, so the
                 ' stored entry is relative to ixnonorFilesDir. If ixnonorFilesDir is "C:\Ixnonor\", then
-                ' "C:\Ixnonor\Reports" becomes "Reports".
-                dirString = Replace(dirString, ixnonorFilesDir, "", 1, 1, CompareMethod.Text)
+                ' "C:\Ixnonor\Reports" becomes "Reports". Both are compared with backslashes.
+                dirString = Replace(dirString, Replace(ixnonorFilesDir, IO.Path.DirectorySeparatorChar, "\"), "", 1, 1, CompareMethod.Text)
                 If Len(Trim(dirString)) > 0 Then
                     ' The trailing backslash is part of the stored entry, and the Update check
                     ' rebuilds the full path as ixnonorFilesDir followed by the entry.
@@ -224,11 +224,10 @@ err_:
             Return
         End If
 
-        While restrictedList.SelectedItems.Count > 0
-            ' Removing an item shifts the indices after it, so the first selected index is taken
-            ' again until nothing is selected.
-            restrictedList.Items.RemoveAt(restrictedList.SelectedIndices(0))
-        End While
+        ' Removing from the highest selected index down leaves the lower selected indices in place.
+        For i As Integer = restrictedList.SelectedIndices.Count - 1 To 0 Step -1
+            restrictedList.Items.RemoveAt(restrictedList.SelectedIndices(i))
+        Next
         updateRestrictedTo()
     End Sub
 
@@ -247,9 +246,9 @@ err_:
         Next
         Dim noItemRemoved As Integer = restrictedList.SelectedItems.Count
 
-        While restrictedList.SelectedItems.Count > 0
-            restrictedList.Items.RemoveAt(restrictedList.SelectedIndices(0))
-        End While
+        For i As Integer = noItemRemoved - 1 To 0 Step -1
+            restrictedList.Items.RemoveAt(restrictedList.SelectedIndices(i))
+        Next
         If noItemRemoved > 0 Then
             MsgBox("Number of Invalid Subdirectories removed: " & noItemRemoved & vbCrLf & "You need to save the change.")
             updateRestrictedTo()

@@ -81,8 +81,10 @@ Public Class editNamesForm
 
         Dim strPath As String
 
-        strPath = ixnonorFilesDir
-        proc = Process.Start("explorer.exe ", strPath)
+        ' The backslashes the program joins paths with become the system's separator, so the file
+        ' manager gets the real path.
+        strPath = Replace(ixnonorFilesDir, "\", IO.Path.DirectorySeparatorChar)
+        proc = Process.Start("explorer.exe", strPath)
         processId = proc.Id
 
         Exit Sub
@@ -98,7 +100,7 @@ Public Class editNamesForm
 
     ''' <summary>
     ''' Runs the whole update in order: apply recorded file moves, validate entries, collect free
-    ''' IDs, load keywords, index each folder, remove invalid entries, then save the keyword lists.
+    ''' IDs, load keywords, index each folder, save the keyword lists, then remove invalid entries.
     ''' </summary>
     Private Sub updateIxnonorButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles updateIxnonorButton.Click
 
@@ -435,6 +437,9 @@ Public Class editNamesForm
         docIdList = Nothing
 
         logEvent("Ënd Indexing", 0)
+        ' The keyword lists are written before invalid names are removed, so removeIdUpdate takes
+        ' their ids out of the written lists.
+        concludeKeywords()
 
         If abort Then
             If evaluation = True Then
@@ -472,8 +477,6 @@ Public Class editNamesForm
 
         End If
 666:
-        concludeKeywords()
-
         keywords.Items.Clear()
 
         work = New OleDb.OleDbCommand("Delete from tWorking where id >=0", con)
@@ -497,7 +500,7 @@ Public Class editNamesForm
         cancelSearchButton.Enabled = False
         updateIxnonorButton.Enabled = True
 
-        explorerButton.Enabled = True
+        explorerButton.Enabled = Not (userType <> 0 And explorerOff = 1)   ' as Load leaves it
 
         ExitButton.Enabled = True
 
@@ -552,6 +555,8 @@ Public Class editNamesForm
 
             For Each fileSystemEntry As String In entries
                 If System.IO.Directory.Exists(fileSystemEntry) Then
+                    ' dirName ends with "\"; Mono joins it and the folder name with "/".
+                    fileSystemEntry = dirName & System.IO.Path.GetFileName(fileSystemEntry)
                     If Mid(fileSystemEntry, Len(fileSystemEntry)) <> "\" Then
                         fileSystemEntry = fileSystemEntry & "\"
                     End If

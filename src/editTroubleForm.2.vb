@@ -146,8 +146,8 @@ Partial Public Class editTroubleForm
 			Dim i As Integer
 			For i = 0 To UBound(theseFiles)
 				' This is the default Replace: case-sensitive, and it removes every occurrence of
-				' the root folder, not just the first one.
-				theseFiles(i) = Replace(theseFiles(i), ixnonorFilesDir, "")
+				' the root folder, not just the first one. Both are compared with backslashes.
+				theseFiles(i) = Replace(Replace(theseFiles(i), IO.Path.DirectorySeparatorChar, "\"), Replace(ixnonorFilesDir, IO.Path.DirectorySeparatorChar, "\"), "")
 				If includeFile(theseFiles(i)) Then 
 					' A file already shown in the list is skipped, so each file is added at most
 					' once.

@@ -17,6 +17,8 @@ Partial Public Class editTroubleForm
             Application.DoEvents()
             For Each d As String In dirs
                 If IO.Directory.Exists(d) Then
+                    ' dirName ends with "\"; Mono joins it and the folder name with "/".
+                    d = dirName & IO.Path.GetFileName(d)
                     If Not (Mid(d, Len(d)) = "\") Then d += "\"
 
                     subDirList.Items.Add(d)

@@ -283,7 +283,7 @@ err_Renamed:
     Private Sub backUpButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles backUpButton.Click
 
         On Error GoTo err_Renamed
-        Dim sourceFile As String = System.Windows.Forms.Application.StartupPath & "\database\" & subDirectory & "\ixnonor.accdb "
+        Dim sourceFile As String = System.Windows.Forms.Application.StartupPath & "\database\" & subDirectory & "\ixnonor.accdb"
         Dim destinationFile As String
         ' This avoids a doubled backslash when the chosen folder already ends in one, such as a
         ' drive root.

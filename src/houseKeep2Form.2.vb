@@ -518,16 +518,16 @@ err:
         Dim id As Integer
         For i = 0 To extensionList.Items.Count - 1
             ext = extensionList.Items.Item(i)
-            ' Rows with a non-negative id already exist in tExtension. Only the extension text is
-            ' compared and written for them.
+            ' Rows with a non-negative id already exist in tExtension. Their extension text and
+            ' file type are compared and written.
             If ext.getExtensionId() >= 0 Then
                 da.SelectCommand = New OleDbCommand("Select * from tExtension where extensionId=" & _
                                   ext.getExtensionId(), con)
                 dr = da.SelectCommand.ExecuteReader()
                 If dr.HasRows() Then
                     dr.Read()
-                    If dr("extension") <> ext.getExtension() Then
-                        com = New OleDbCommand("update tExtension set extension = ?" & _
+                    If dr("extension") <> ext.getExtension() Or dr("fileType") <> ext.getFileType() Then
+                        com = New OleDbCommand("update tExtension set extension = ?, fileType = " & ext.getFileType() & _
                                                " where extensionId = " & ext.getExtensionId(), con)
                         com.Parameters.AddWithValue("@extension", ext.getExtension())
                         com.ExecuteNonQuery()

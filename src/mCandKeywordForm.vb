@@ -202,9 +202,10 @@ err_:
         ElseIf candidateKeywordList.SelectedItems.Count = 1 Then
             candidateKeywordList.Items.RemoveAt(candidateKeywordList.SelectedIndex)
         Else
-            ' Each Remove shrinks SelectedItems, so item 0 is taken until none remain.
+            ' The last selected item goes first, so the indices of the others stay valid (Mono
+            ' does not shift a selection when an earlier item is removed).
             Do While candidateKeywordList.SelectedItems.Count > 0
-                candidateKeywordList.Items.Remove(candidateKeywordList.SelectedItems(0))
+                candidateKeywordList.Items.Remove(candidateKeywordList.SelectedItems(candidateKeywordList.SelectedItems.Count - 1))
             Loop
         End If
         listchanged = True

@@ -160,12 +160,12 @@ Public Class mKeywordForm
             Exit Sub
         End If
 
-        ' Always takes the first remaining selected item. Removing it shifts the indices, so
-        ' looping on index 0 drains the whole selection.
+        ' Always takes the last remaining selected item, so the indices of the others stay valid
+        ' (Mono does not shift a selection when an earlier item is removed).
         While keywordList.SelectedItems.Count > 0
             ' Kept until Save, which deletes the stored ones.
-            deleteKeywordIdList.Items.Add(keywordList.SelectedItems(0))
-            keywordList.Items.RemoveAt(keywordList.SelectedIndices(0))
+            deleteKeywordIdList.Items.Add(keywordList.SelectedItems(keywordList.SelectedItems.Count - 1))
+            keywordList.Items.RemoveAt(keywordList.SelectedIndices(keywordList.SelectedIndices.Count - 1))
         End While
         listChanged = True
         Exit Sub
@@ -367,6 +367,7 @@ Public Class mKeywordForm
                 Exit Sub
             End If
             movedCount = 0
+            ' The last selected word goes first, as in removeButton_Click.
             While importedKWList.SelectedItems.Count > 0
                 ' At the limit, the move stops and the remaining selected words stay in the
                 ' right-hand list.
@@ -379,14 +380,14 @@ Public Class mKeywordForm
                 ' Words that already exist or are too short are not added, yet they are still
                 ' removed from the right-hand list below. This keeps the loop moving on to the
                 ' next selected word.
-                If keywordList.FindStringExact(CStr(importedKWList.SelectedItems(0))) < 0 And Len(importedKWList.SelectedItems(0)) > 2 Then
+                If keywordList.FindStringExact(CStr(importedKWList.SelectedItems(importedKWList.SelectedItems.Count - 1))) < 0 And Len(importedKWList.SelectedItems(importedKWList.SelectedItems.Count - 1)) > 2 Then
                     ' -998 is also below -99, so Save inserts these as new keywords.
-                    complexItem = New ClassData.keywordType(CStr(importedKWList.SelectedItems(0)), -998)
+                    complexItem = New ClassData.keywordType(CStr(importedKWList.SelectedItems(importedKWList.SelectedItems.Count - 1)), -998)
                     keywordList.Items.Add(complexItem)
                     movedCount += 1
                 End If
 
-                importedKWList.Items.RemoveAt(importedKWList.SelectedIndices(0))
+                importedKWList.Items.RemoveAt(importedKWList.SelectedIndices(importedKWList.SelectedIndices.Count - 1))
 
             End While
 666:
@@ -421,7 +422,7 @@ Public Class mKeywordForm
 
         While importedKWList.SelectedItems.Count > 0
 
-            importedKWList.Items.RemoveAt(importedKWList.SelectedIndices(0))
+            importedKWList.Items.RemoveAt(importedKWList.SelectedIndices(importedKWList.SelectedIndices.Count - 1))
         End While
     End Sub
     Private Sub moveCandButton()
@@ -433,6 +434,7 @@ Public Class mKeywordForm
             Exit Sub
         End If
         movedCount = 0
+        ' The last selected word goes first, as in removeButton_Click.
         While candidateKeywordList.SelectedItems.Count > 0
             If keywordList.Items.Count >= 50000 Then
                 MsgBox("Max. reached.")
@@ -441,13 +443,13 @@ Public Class mKeywordForm
 
 
             ' Unlike the file import, candidates are not checked for length here.
-            If keywordList.FindStringExact(CStr(candidateKeywordList.SelectedItems(0))) < 0 Then
-                complexItem = New ClassData.keywordType(CStr(candidateKeywordList.SelectedItems(0)), -998)
+            If keywordList.FindStringExact(CStr(candidateKeywordList.SelectedItems(candidateKeywordList.SelectedItems.Count - 1))) < 0 Then
+                complexItem = New ClassData.keywordType(CStr(candidateKeywordList.SelectedItems(candidateKeywordList.SelectedItems.Count - 1)), -998)
                 keywordList.Items.Add(complexItem)
                 movedCount += 1
             End If
 
-            candidateKeywordList.Items.RemoveAt(candidateKeywordList.SelectedIndices(0))
+            candidateKeywordList.Items.RemoveAt(candidateKeywordList.SelectedIndices(candidateKeywordList.SelectedIndices.Count - 1))
 
         End While
 666:
@@ -508,7 +510,7 @@ Public Class mKeywordForm
 
         While candidateKeywordList.SelectedItems.Count > 0
 
-            candidateKeywordList.Items.RemoveAt(candidateKeywordList.SelectedIndices(0))
+            candidateKeywordList.Items.RemoveAt(candidateKeywordList.SelectedIndices(candidateKeywordList.SelectedIndices.Count - 1))
         End While
     End Sub
     ''' <summary>

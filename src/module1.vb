@@ -161,9 +161,8 @@ Module Module1
             If mode = 4 Then
                 myString = Trim(drKeys("docIds"))
                 If drKeys("overflow") = 1 Then
-                    ' When overflow = 1, the overflow text takes the place of docIds here.
-                    ' getDocIdBits appends it to docIds instead.
-                    myString = getOverflows(drKeys("keywordId"))
+                    ' The overflow rows continue docIds, as in getDocIdBits.
+                    myString = myString & getOverflows(drKeys("keywordId"))
                 End If
                 keyword.setDocIdBits(ibits)
                 If Len(myString) > 0 Then
@@ -453,10 +452,11 @@ Module Module1
 
     ''' <summary>
     ''' This is a case-insensitive containment test, not a prefix test. The root may appear anywhere
-    ''' in dirName.
+    ''' in dirName. Both are compared in the system's separator, which FileInfo.DirectoryName gives.
     ''' </summary>
     Public Function withInScope(ByVal dirName As String, ByRef db As ClassData.databaseClass) As Boolean
-        If InStr(UCase(dirName), UCase(db.getIxnonorFilesDir())) > 0 Then
+        Dim sep As Char = IO.Path.DirectorySeparatorChar
+        If InStr(UCase(Replace(dirName, "\", sep)), UCase(Replace(db.getIxnonorFilesDir(), "\", sep))) > 0 Then
             Return True
         End If
         Return False 'if none is satisfied

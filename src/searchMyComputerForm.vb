@@ -75,9 +75,10 @@ Public Class searchMyComputerForm
             MsgBox("Nothing selected.")
             Exit Sub
         End If
-        Do While listx.SelectedIndices.Count > 0
-            listx.Items.RemoveAt(listx.SelectedIndices(0))
-        Loop
+        ' The selected entries are copied first: under Mono a removal clears the selection.
+        For Each x As Object In New ArrayList(listx.SelectedItems)
+            listx.Items.Remove(x)
+        Next
         PauseProg(messageLabel, "..Removed ...", 1, 1)
     End Sub
 

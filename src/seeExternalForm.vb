@@ -134,11 +134,10 @@ Public Class seeExternalForm
         ElseIf currentFiles.SelectedItems.Count = 1 Then
             currentFiles.Items.RemoveAt(currentFiles.SelectedIndex)
         Else
-            ' Each Remove shrinks SelectedItems, so item 0 is always the next selected entry still
-            ' in the list.
-            Do While currentFiles.SelectedItems.Count > 0
-                currentFiles.Items.Remove(currentFiles.SelectedItems(0))
-            Loop
+            ' The selected entries are copied first: under Mono a Remove clears the selection.
+            For Each x As Object In New ArrayList(currentFiles.SelectedItems)
+                currentFiles.Items.Remove(x)
+            Next
         End If
         PauseProg(messageLabel, "..Removed ...", 1, 1)
         clearDisplay()
@@ -326,7 +325,7 @@ Public Class seeExternalForm
 
         'Display without launching the associated viewing program
         If autoAll.Checked Then                      'Display all formats in parallel auto
-            search.viewFile(fileName)
+            search.viewExternalFile(fileName)
             Exit Sub
         Else
             ' The extension tests come before the type codes, so an .rtf file never reaches the
@@ -380,7 +379,7 @@ Public Class seeExternalForm
                     ' already enabled.
                     fixButtons(1)               'All to enabled
                 End If
-                If autoOthers.Checked Then search.viewFile(fileName)  'Auto display the associated application in addition to the above
+                If autoOthers.Checked Then search.viewExternalFile(fileName)  'Auto display the associated application in addition to the above
             End If
         End If
         ' If the tabs are reordered in the designer, this index picks the wrong page.
@@ -409,7 +408,7 @@ Public Class seeExternalForm
         currentFiles_Click(sender, e)
     End Sub
 
-    Private Sub imageComboBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles imageComboBox.TextChanged
+    Private Sub imageComboBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles imageComboBox.SelectedIndexChanged
         ' The names are compared case-insensitively, so "Autosize" matches AutoSize. The if-chain
         ' depends on the Items order in the designer.
         If UCase(PictureBox1.SizeMode.ToString) <> UCase(imageComboBox.Text) Then

@@ -1,0 +1,28 @@
+''' <summary>The read-only view of a file's name, classification and abstract, opened from the
+''' trouble-shoot screen's lists.</summary>
+Public Class viewAbstractFormTests
+
+    <Fact>
+    Public Sub ShowsNameClassifierValuesAndAbstractAndCloses()
+        RunUI(Sub()
+                  AddFile("a.txt", "zebra")
+                  StartProgram()
+                  Login("IXNONOR", "ixnonor")
+                  UpdateIxnonor()
+                  Db("update tIndex set index1 = '1'")
+                  IO.File.Delete(IO.Path.Combine(Home, "IxnonorFiles", "a.txt"))
+                  Forms.topForm.go41()
+                  Forms.editTroubleForm.findInValidButton.PerformClick()
+                  Forms.editTroubleForm.invalidFiles.SelectedIndex = 0
+                  Dim shown As String() = Nothing
+                  OnDialog("viewAbstractForm") = Sub(d)
+                                                     Dim v As viewAbstractForm = CType(d, viewAbstractForm)
+                                                     shown = {v.fileNameText.Text, v.classifierText.Text, v.abstractText.Text}
+                                                     v.exitButton.PerformClick()
+                                                 End Sub
+                  Forms.editTroubleForm.viewInValidButton.PerformClick()
+                  Assert.Equal({"a.txt", "Category: ..........Others" & vbCrLf, "a.txt" & vbCrLf & "zebra"}, shown)
+                  Assert.False(Forms.viewAbstractForm.Visible)
+              End Sub)
+    End Sub
+End Class
