@@ -58,7 +58,8 @@ err_Renamed:
             Exit Sub
         End If
         ' Only reached once the typed key matches the installed one, ignoring case.
-        proc = Process.Start("http://www.vendor.example/ixnonor/members.php?license=" & licenseText.Text)
+        ' Mono does not hand a web address to the desktop's opener, so off Windows xdg-open is started with it.
+        If IO.Path.DirectorySeparatorChar = "\" Then proc = Process.Start("http://www.vendor.example/ixnonor/members.php?license=" & licenseText.Text) Else proc = Process.Start("xdg-open", """http://www.vendor.example/ixnonor/members.php?license=" & licenseText.Text & """")
         Exit Sub
 err_Renamed:
 888:    MsgBox(Me.Name & ":" & MethodInfo.GetCurrentMethod().Name & "::" & Err.Description)
@@ -67,7 +68,8 @@ err_Renamed:
         On Error GoTo err_Renamed
 
         Dim siteoHome As Process
-        siteoHome = Process.Start("http://www.vendor.example/ixnonor")
+        ' Off Windows through xdg-open, as in RegisterButton_Click.
+        If IO.Path.DirectorySeparatorChar = "\" Then siteoHome = Process.Start("http://www.vendor.example/ixnonor") Else siteoHome = Process.Start("xdg-open", "http://www.vendor.example/ixnonor")
         Exit Sub
 err_Renamed:
 888:    MsgBox(Me.Name & ":" & MethodInfo.GetCurrentMethod().Name & "::" & Err.Description)

@@ -141,42 +141,46 @@ Partial Class helpForm
         '
         'bottomButton
         '
-        Me.bottomButton.Font = New System.Drawing.Font("Bernard MT Condensed", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bottomButton.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.bottomButton.Image = CType(resources.GetObject("bottomButton.Image"), System.Drawing.Image)
         Me.bottomButton.Location = New System.Drawing.Point(178, 4)
         Me.bottomButton.Name = "bottomButton"
         Me.bottomButton.Size = New System.Drawing.Size(49, 24)
         Me.bottomButton.TabIndex = 5
+        Me.bottomButton.Text = ">|"
         Me.bottomButton.UseVisualStyleBackColor = True
         '
         'nextButton
         '
-        Me.nextButton.Font = New System.Drawing.Font("Bernard MT Condensed", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.nextButton.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.nextButton.Image = CType(resources.GetObject("nextButton.Image"), System.Drawing.Image)
         Me.nextButton.Location = New System.Drawing.Point(121, 4)
         Me.nextButton.Name = "nextButton"
         Me.nextButton.Size = New System.Drawing.Size(49, 24)
         Me.nextButton.TabIndex = 4
+        Me.nextButton.Text = ">"
         Me.nextButton.UseVisualStyleBackColor = True
         '
         'previousButton
         '
-        Me.previousButton.Font = New System.Drawing.Font("Bernard MT Condensed", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.previousButton.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.previousButton.Image = CType(resources.GetObject("previousButton.Image"), System.Drawing.Image)
         Me.previousButton.Location = New System.Drawing.Point(64, 4)
         Me.previousButton.Name = "previousButton"
         Me.previousButton.Size = New System.Drawing.Size(49, 24)
         Me.previousButton.TabIndex = 3
+        Me.previousButton.Text = "<"
         Me.previousButton.UseVisualStyleBackColor = True
         '
         'topButton
         '
-        Me.topButton.Font = New System.Drawing.Font("Bernard MT Condensed", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.topButton.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.topButton.Image = CType(resources.GetObject("topButton.Image"), System.Drawing.Image)
         Me.topButton.Location = New System.Drawing.Point(8, 4)
         Me.topButton.Name = "topButton"
         Me.topButton.Size = New System.Drawing.Size(49, 24)
         Me.topButton.TabIndex = 2
+        Me.topButton.Text = "|<"
         Me.topButton.UseVisualStyleBackColor = True
         '
         'exitButton

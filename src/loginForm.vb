@@ -413,8 +413,16 @@ L0:
         messageLabel.Text = ""
         milliSec = 1
         watchString = ""
+        ' The watchers of an earlier login (Home, then login) stop: each would record every move again.
+        If fileSystemWatchers IsNot Nothing Then
+            For k As Integer = 0 To UBound(fileSystemWatchers)
+                fileSystemWatchers(k).Dispose()
+                dirSystemWatchers(k).Dispose()
+            Next
+        End If
         For k As Integer = 0 To ixnonorCombinedDir.Items.Count - 1
-            Dim directory1 As String = ixnonorCombinedDir.Items(k)
+            ' The watcher gets the system's separators: a watched path with backslashes raises no event under Mono.
+            Dim directory1 As String = Replace(ixnonorCombinedDir.Items(k), "\", IO.Path.DirectorySeparatorChar)
             ReDim Preserve fileSystemWatchers(k)
             fileSystemWatchers(k) = New FileSystemWatcher(directory1, "*.*")
 
@@ -460,6 +468,21 @@ L0:
 
     End Sub
 
+    ''' <summary>
+    ''' A watcher watches its folder in the system's separators; the path it reports is turned back
+    ''' into the program's form, the folder as ixnonorCombinedDir names it followed by names joined
+    ''' with "\", as the Update's dissolve routines compare it.
+    ''' </summary>
+    Private Function programPath(ByVal sender As Object, ByVal fullPath As String) As String
+        Dim watched As String = CType(sender, FileSystemWatcher).Path
+        For Each d As String In ixnonorCombinedDir.Items
+            If Replace(d, "\", IO.Path.DirectorySeparatorChar) = watched Then
+                Return d & Replace(Mid(fullPath, Len(watched) + 1), IO.Path.DirectorySeparatorChar, "\").TrimStart("\"c)
+            End If
+        Next
+        Return fullPath
+    End Function
+
     Private Sub onChanged(ByVal sender As Object, ByVal e As FileSystemEventArgs)
 
     End Sub
@@ -470,7 +493,7 @@ L0:
 
     Private Sub onRenamed(ByVal sender As Object, ByVal e As RenamedEventArgs)
         systemFileId = datetimeObject.convertDateTime(Now.Year, Now.Month, Now.Day, Now.Hour, Now.Minute, Now.Second)
-        watchString &= "File-Renamed " & Chr(30) & e.OldFullPath & Chr(30) & e.OldName & Chr(30) & " To " & Chr(30) & e.FullPath & Chr(30) & e.Name & Chr(30) & systemFileId & "|"
+        watchString &= "File-Renamed " & Chr(30) & programPath(sender, e.OldFullPath) & Chr(30) & e.OldName & Chr(30) & " To " & Chr(30) & programPath(sender, e.FullPath) & Chr(30) & e.Name & Chr(30) & systemFileId & "|"
         systemFileId = ""
     End Sub
 
@@ -478,13 +501,13 @@ L0:
         Dim Id As String = datetimeObject.convertDateTime(Now.Year, Now.Month, Now.Day, Now.Hour, Now.Minute, Now.Second())
         If Val(Id) - Val(systemFileId) > 1 Then systemFileId = "" 'Id has been used up.
         If systemFileId = "" Then systemFileId = Id
-        watchString &= "File-Created " & Chr(30) & e.FullPath & Chr(30) & e.Name & Chr(30) & systemFileId & "|"
+        watchString &= "File-Created " & Chr(30) & programPath(sender, e.FullPath) & Chr(30) & e.Name & Chr(30) & systemFileId & "|"
         systemFileId = ""
     End Sub
 
     Private Sub onDeleted(ByVal sender As Object, ByVal e As FileSystemEventArgs)
         systemFileId = datetimeObject.convertDateTime(Now.Year, Now.Month, Now.Day, Now.Hour, Now.Minute, Now.Second)
-        watchString &= "File-Deleted " & Chr(30) & e.FullPath & Chr(30) & e.Name & Chr(30) & systemFileId & "|"
+        watchString &= "File-Deleted " & Chr(30) & programPath(sender, e.FullPath) & Chr(30) & e.Name & Chr(30) & systemFileId & "|"
 
     End Sub
 
@@ -502,7 +525,7 @@ L0:
 
     Private Sub dirOnRenamed(ByVal sender As Object, ByVal e As RenamedEventArgs)
         systemFileId = datetimeObject.convertDateTime(Now.Year, Now.Month, Now.Day, Now.Hour, Now.Minute, Now.Second)
-        watchString &= "Dir-Renamed " & Chr(30) & e.OldFullPath & Chr(30) & e.OldName & Chr(30) & " To " & Chr(30) & e.FullPath & Chr(30) & e.Name & Chr(30) & systemFileId & "|"
+        watchString &= "Dir-Renamed " & Chr(30) & programPath(sender, e.OldFullPath) & Chr(30) & e.OldName & Chr(30) & " To " & Chr(30) & programPath(sender, e.FullPath) & Chr(30) & e.Name & Chr(30) & systemFileId & "|"
         systemFileId = ""
     End Sub
 
@@ -511,13 +534,13 @@ L0:
         Dim Id As String = datetimeObject.convertDateTime(Now.Year, Now.Month, Now.Day, Now.Hour, Now.Minute, Now.Second())
         If Val(Id) - Val(systemFileId) > 1 Then systemFileId = "" 'Id has been used up.
         If systemFileId = "" Then systemFileId = Id
-        watchString &= "Dir-Created " & Chr(30) & e.FullPath & Chr(30) & e.Name & Chr(30) & systemFileId & "|"
+        watchString &= "Dir-Created " & Chr(30) & programPath(sender, e.FullPath) & Chr(30) & e.Name & Chr(30) & systemFileId & "|"
         systemFileId = ""
     End Sub
 
     Private Sub dironDeleted(ByVal sender As Object, ByVal e As FileSystemEventArgs)
         systemFileId = datetimeObject.convertDateTime(Now.Year, Now.Month, Now.Day, Now.Hour, Now.Minute, Now.Second)
-        watchString &= "Dir-Deleted " & Chr(30) & e.FullPath & Chr(30) & e.Name & Chr(30) & systemFileId & "|"
+        watchString &= "Dir-Deleted " & Chr(30) & programPath(sender, e.FullPath) & Chr(30) & e.Name & Chr(30) & systemFileId & "|"
 
     End Sub
 

@@ -43,6 +43,15 @@ Public Module UI
                                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
                                         f.Dispose()
                                     Next
+                                    ' The program's file watchers stop before their library is removed.
+                                    If fileSystemWatchers IsNot Nothing Then
+                                        For k As Integer = 0 To UBound(fileSystemWatchers)
+                                            fileSystemWatchers(k).Dispose()
+                                            dirSystemWatchers(k).Dispose()
+                                        Next
+                                        fileSystemWatchers = Nothing
+                                        dirSystemWatchers = Nothing
+                                    End If
                                     If con IsNot Nothing Then con.Close()
                                     If cnTop IsNot Nothing Then cnTop.Close()
                                 End Try
@@ -143,6 +152,7 @@ Public Module UI
 
     ''' <summary>Index > Copy Files & Update Ixnonor, then Update IXNONOR.</summary>
     Public Sub UpdateIxnonor()
+        Thread.Sleep(300)   ' the file watchers record what the test did to the library first
         Forms.topForm.go31()
         Forms.editNamesForm.updateIxnonorButton.PerformClick()
     End Sub
