@@ -105,4 +105,22 @@ Public Class copyFileFormTests
             Assert.Equal("No file Names Selected.", Messages.Last())
         End Sub)
     End Sub
+
+    <Fact>
+    Public Sub WithoutOverwriteTheUserIsAskedBeforeAFileIsReplaced()
+        RunUI(Sub()
+            Dim f As seeExternalForm = screen()
+            IO.File.WriteAllText(path("copies/a.txt"), "old")
+            Assert.True(use(f, Sub(d)
+                chooseFolder(path("copies"))
+                d.browseFolderButton.PerformClick()
+                d.overwriteCheck.Checked = False
+                Answers.Enqueue(MsgBoxResult.No)
+                d.copyButton.PerformClick()
+            End Sub))
+            Assert.Equal("Replace the file " & path("copies") & "\a.txt?", Messages(Messages.Count - 2))
+            Assert.Equal("Copy Finished.", Messages.Last())
+            Assert.Equal("old|beta", IO.File.ReadAllText(path("copies/a.txt")) & "|" & IO.File.ReadAllText(path("copies/b.txt")))
+        End Sub)
+    End Sub
 End Class
