@@ -95,6 +95,12 @@ Public Module UI
         Return IO.File.ReadAllText(IO.Path.Combine(folder, "messages.txt"))
     End Function
 
+    Public ReadOnly Property ChildHome As String
+        Get
+            Return AppDomain.CurrentDomain.BaseDirectory
+        End Get
+    End Property
+
     Public Sub Main(ByVal args() As String)
         childRun = True
         Dim names() As String = args(0).Split("."c)
@@ -157,9 +163,12 @@ Public Module UI
         Forms.editNamesForm.updateIxnonorButton.PerformClick()
     End Sub
 
-    ''' <summary>Runs SQL on the library database with the sqlite3 command; rows by line, columns by "|".</summary>
-    Public Function Db(ByVal sql As String) As String
-        Dim p As Process = Process.Start(New ProcessStartInfo("sqlite3", """" & IO.Path.Combine(Home, "database/Production/ixnonor.accdb") & """ """ & sql.Replace("""", "\""") & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+    ''' <summary>
+    ''' Runs SQL on the library database with the sqlite3 command, rows by line, columns by "|"; the
+    ''' database beside the test host, or beside the test assembly (ChildHome) for a child process.
+    ''' </summary>
+    Public Function Db(ByVal sql As String, Optional ByVal folder As String = Nothing) As String
+        Dim p As Process = Process.Start(New ProcessStartInfo("sqlite3", """" & IO.Path.Combine(If(folder, Home), "database/Production/ixnonor.accdb") & """ """ & sql.Replace("""", "\""") & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim output As String = p.StandardOutput.ReadToEnd()
         p.WaitForExit()
         Return output.Trim()

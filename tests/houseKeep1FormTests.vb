@@ -165,7 +165,7 @@ Public Class houseKeep1FormTests
                       .resetButton.PerformClick()
                       Assert.Equal("Database reset.", Messages.Last())
                       Assert.Equal("0", sqlite("database/Archive/ixnonor.accdb", "select count(*) from tIndex"))
-                      ' Resetting the current database ends the program: only its refusal is run here.
+                      ' Resetting the current database ends the program: its Yes runs in ResetCurrentDatabase.
                       Db("insert into tIndex (docId, fileFullName) values (1, 'a.txt')")
                       .database2Combo.SelectedIndex = 1
                       Answers.Enqueue(MsgBoxResult.No)
@@ -208,5 +208,22 @@ Public Class houseKeep1FormTests
                   End With
                   Assert.Equal("mainMenuForm", Forms.topForm.currentForm.Name)
               End Sub)
+    End Sub
+
+    Public Shared Sub ResetCurrentDatabase()
+        Db("insert into tIndex (docId, fileFullName) values (1, 'a.txt')")
+        StartProgram()
+        Login("IXNONOR", "ixnonor")
+        Forms.topForm.go46()
+        Forms.houseKeep1Form.passwordText.Text = "sure"
+        Forms.houseKeep1Form.database2Combo.SelectedIndex = 1
+        Answers.Enqueue(MsgBoxResult.Yes)
+        Forms.houseKeep1Form.resetButton.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub ResettingTheCurrentDatabaseEndsTheProgram()
+        Assert.EndsWith("Database reset .. The Program will close and you will need to login again." & vbLf, RunEnding("houseKeep1FormTests.ResetCurrentDatabase"))
+        Assert.Equal("0", Db("select count(*) from tIndex", ChildHome))
     End Sub
 End Class

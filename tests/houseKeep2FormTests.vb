@@ -5,14 +5,14 @@ Public Class houseKeep2FormTests
 
     ''' <summary>a.txt (docId 1) and the missing b.txt (docId 2, suppressed, abstract and class updated);
     ''' alpha lists a.txt, beta a.txt and b.txt (b.txt in an overflow row), gamma nothing.</summary>
-    Private Sub library()
+    Private Shared Sub library()
         Db("insert into tIndex (docId, fileFullName, fileName, abstract, index1) values (1, 'a.txt', 'a.txt', 'About a', '1'); " &
            "insert into tIndex (docId, fileFullName, fileName, suppress, abstract, abstractUpdated, classifiedDate, index1) values (2, 'b.txt', 'b.txt', 1, 'Lost b', 20240101, 20240101, '1'); " &
            "insert into tKeywords (keywordId, keyword, docIds, overflow) values (1, 'alpha', ',1,', 0), (2, 'beta', ',1,', 1), (3, 'gamma', '', 0); " &
            "insert into tOverflow (id, overflowId, overflow) values (1, 2, ',2,')")
     End Sub
 
-    Private Sub openHouseKeep2(Optional ByVal loginId As String = "IXNONOR", Optional ByVal password As String = "ixnonor")
+    Private Shared Sub openHouseKeep2(Optional ByVal loginId As String = "IXNONOR", Optional ByVal password As String = "ixnonor")
         StartProgram()
         Login(loginId, password)
         Forms.topForm.go47()
@@ -22,7 +22,7 @@ Public Class houseKeep2FormTests
         Return Forms.houseKeep2Form.reportText.Text
     End Function
 
-    Private Sub clickOK(ByVal dialog As Form)
+    Private Shared Sub clickOK(ByVal dialog As Form)
         dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
     End Sub
 
@@ -276,7 +276,7 @@ Public Class houseKeep2FormTests
                           .changeButton.PerformClick()
                           Assert.Equal(c(1), Messages.Last())
                       Next
-                      ' Saving a changed directory ends the program: the change is only checked here.
+                      ' Saving a changed directory ends the program: that runs in ChangeFilesDirectory.
                       Assert.Equal(moved & "\", .ixnonorDirText.Text)
                       Assert.False(.resetButton.Enabled)
                   End With
@@ -292,5 +292,31 @@ Public Class houseKeep2FormTests
                   Forms.houseKeep2Form.exitButton.PerformClick()
                   Assert.Equal("mainMenuForm", Forms.topForm.currentForm.Name)
               End Sub)
+    End Sub
+
+    Public Shared Sub ChangeFilesDirectory()
+        Dim moved As String = IO.Path.Combine(Home, "database", "moved")
+        IO.Directory.CreateDirectory(moved)
+        IO.File.WriteAllText(IO.Path.Combine(moved, "a.txt"), "a")
+        IO.File.WriteAllText(IO.Path.Combine(moved, "b.txt"), "b")
+        library()
+        openHouseKeep2()
+        With Forms.houseKeep2Form
+            .TabControl1.SelectedIndex = 2
+            .passwordText.Text = "sure"
+            Answers.Enqueue(MsgBoxResult.Yes)
+            OnDialog("") = Sub(f)
+                               Forms.houseKeep2Form.FolderBrowserDialog1.SelectedPath = moved
+                               clickOK(f)
+                           End Sub
+            .changeButton.PerformClick()
+            .saveRestrictionButton.PerformClick()
+        End With
+    End Sub
+
+    <Fact>
+    Public Sub SavingAChangedFilesDirectoryEndsTheProgram()
+        Assert.EndsWith("System Profile Saved." & vbLf & "Ixnonor File Directory Changed. System will end. You need to login again" & vbLf, RunEnding("houseKeep2FormTests.ChangeFilesDirectory"))
+        Assert.Equal(IO.Path.Combine(ChildHome, "database", "moved") & "\", Db("select virtualIxnonorDir from tParams", ChildHome))
     End Sub
 End Class

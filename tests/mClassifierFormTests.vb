@@ -1,7 +1,7 @@
 ''' <summary>Maintain > Maintain Classifiers (mClassifierForm, jobs MC1-MC4).</summary>
 Public Class mClassifierFormTests
 
-    Private Function open(ParamArray files() As String) As mClassifierForm
+    Private Shared Function open(ParamArray files() As String) As mClassifierForm
         For Each f As String In files
             AddFile(f, "text of " & f)
         Next
@@ -12,7 +12,7 @@ Public Class mClassifierFormTests
         Return Forms.mClassifierForm
     End Function
 
-    Private Sub add(ByVal f As mClassifierForm, ByVal label As String, ByVal type As Integer)
+    Private Shared Sub add(ByVal f As mClassifierForm, ByVal label As String, ByVal type As Integer)
         f.newValue.Text = label
         f.typeCombo.SelectedIndex = type
         f.addValueButton.PerformClick()
@@ -133,7 +133,8 @@ Public Class mClassifierFormTests
               End Sub)
     End Sub
 
-    ''' <summary>Raising the maximum ends the program (End), so only its refusals and the No answer run here.</summary>
+    ''' <summary>Raising the maximum ends the program (End): its refusals and the No answer run here, the Yes
+    ''' answer in a child process (RaiseMaximum).</summary>
     <Fact>
     Public Sub MaximumStopsAddingAndIsRaisedOnlyWhenFull()
         RunUI(Sub()
@@ -180,5 +181,24 @@ Public Class mClassifierFormTests
             If m.name = "OnMouseUp" Then list.SelectedIndex = onto
             GetType(Control).GetMethod(m.name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(list, {New MouseEventArgs(MouseButtons.Left, 1, r.X + 5, r.Y + r.Height \ 2, 0)})
         Next
+    End Sub
+
+    Public Shared Sub RaiseMaximum()
+        Dim f As mClassifierForm = open("a.txt")
+        For i As Integer = 2 To 10
+            add(f, "C" & i, 1)
+        Next
+        f.saveButton.PerformClick()
+        Answers.Enqueue(MsgBoxResult.Yes)
+        f.expandButton.PerformClick()
+    End Sub
+
+    ''' <summary>Access-only statements go through the stand-in: ADD column, SELECT INTO, ADD PRIMARY KEY.</summary>
+    <Fact>
+    Public Sub RaisedMaximumAddsFiveSlotsAndEnds()
+        RunEnding("mClassifierFormTests.RaiseMaximum")
+        Assert.Equal("15", Db("select maxTable from tParams", ChildHome))
+        Assert.Equal("0|0|Not Classified", Db("select t.index15, b.indexId, b.indexName from tIndex t, table15 b where b.indexId = 0", ChildHome))
+        Assert.Equal("1", Db("select count(*) from pragma_table_info('table11') where pk = 1 and name = 'indexId'", ChildHome))
     End Sub
 End Class

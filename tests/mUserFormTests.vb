@@ -133,4 +133,20 @@ Public Class mUserFormTests
                   Assert.Equal("mainMenuForm", Forms.topForm.currentForm.Name)
               End Sub)
     End Sub
+
+    Public Shared Sub DeleteOwnLogin()
+        Db("insert into tUser (userId, loginId, passwordx, userType) values (7, 'bob', 'x', 0); insert into tProfile (userId) values (7)")
+        StartProgram()
+        Login("bob", "x")
+        Forms.topForm.go44()
+        Forms.mUserForm.deleteCombo.SelectedIndex = Forms.mUserForm.deleteCombo.FindStringExact("bob")
+        Answers.Enqueue(MsgBoxResult.Yes)
+        Forms.mUserForm.deleteButton.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub DeletingTheLoggedInUserEndsTheProgram()
+        Assert.EndsWith("User Deleted." & vbLf & "Current User is deleted. Click O.K. to end" & vbLf, RunEnding("mUserFormTests.DeleteOwnLogin"))
+        Assert.Equal("0", Db("select count(*) from tUser where userId = 7", ChildHome))
+    End Sub
 End Class
