@@ -21,7 +21,7 @@ Public Class AboutFormTests
                                                                                       a.licenseText.Text = key
                                                                                       a.RegisterButton.PerformClick()
                                                                                   Next
-                                                                                  page = TopFormTests.Opened(Sub() a.enquiryButton.PerformClick())
+                                                                                  page = Opened(Sub() a.enquiryButton.PerformClick())
                                                                                   a.exitButton.PerformClick()
                                                                               End Sub))
                                           End Sub

@@ -378,31 +378,14 @@ Public Class SearchwithinTests
     ''' <summary>View hands the file's real path to the desktop opener (xdg-open, here a stand-in on PATH).</summary>
     <Fact>
     Public Sub ViewOpensTheSelectedFile()
-        Dim bin As String = IO.Path.Combine(IO.Path.GetTempPath(), "swopener" & Process.GetCurrentProcess().Id)
-        Dim record As String = IO.Path.Combine(bin, "opened")
-        IO.Directory.CreateDirectory(bin)
-        IO.File.WriteAllText(IO.Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > " & record & vbLf)
-        Process.Start(New ProcessStartInfo("chmod", "+x " & IO.Path.Combine(bin, "xdg-open")) With {.UseShellExecute = False}).WaitForExit()
-        Dim path As String = Environment.GetEnvironmentVariable("PATH")
-        Environment.SetEnvironmentVariable("PATH", bin & ":" & path)
-        Try
-            RunUI(Sub()
-                      library()
-                      Dim f As SearchwithinForm = selectAll()
-                      pick(f, "beta.txt")
-                      f.viewFoundButton.PerformClick()
-                      For i As Integer = 1 To 50
-                          If IO.File.Exists(record) Then Exit For
-                          Pump(100)
-                      Next
-                      Dim opened As String = IO.File.ReadAllText(record).Trim()
-                      Assert.True(IO.File.Exists(opened), opened)
-                      Assert.Equal("apple durian", IO.File.ReadAllText(opened))
-                  End Sub)
-        Finally
-            Environment.SetEnvironmentVariable("PATH", path)
-            IO.Directory.Delete(bin, True)
-        End Try
+        RunUI(Sub()
+                  library()
+                  Dim f As SearchwithinForm = selectAll()
+                  pick(f, "beta.txt")
+                  Dim file As String = Opened(AddressOf f.viewFoundButton.PerformClick)
+                  Assert.True(IO.File.Exists(file), file)
+                  Assert.Equal("apple durian", IO.File.ReadAllText(file))
+              End Sub)
     End Sub
 
     <Fact>

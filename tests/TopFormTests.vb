@@ -150,31 +150,6 @@ Public Class TopFormTests
         Assert.DoesNotContain("before you quit", ending)
     End Sub
 
-    ''' <summary>
-    ''' Runs act with a stand-in xdg-open (the desktop's opener off Windows) first on PATH, and
-    ''' returns what it was asked to open.
-    ''' </summary>
-    Friend Shared Function Opened(ByVal act As Action) As String
-        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "t12opener" & Process.GetCurrentProcess().Id)
-        Dim log As String = IO.Path.Combine(dir, "log")
-        Dim searchPath As String = Environment.GetEnvironmentVariable("PATH")
-        IO.Directory.CreateDirectory(dir)
-        IO.File.WriteAllText(IO.Path.Combine(dir, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$@"" >> """ & log & """" & vbLf)
-        Process.Start(New ProcessStartInfo("chmod", "+x " & IO.Path.Combine(dir, "xdg-open")) With {.UseShellExecute = False}).WaitForExit()
-        Environment.SetEnvironmentVariable("PATH", dir & ":" & searchPath)
-        Try
-            act()
-            For i As Integer = 1 To 30
-                If IO.File.Exists(log) Then Exit For
-                Pump(100)
-            Next
-            Return If(IO.File.Exists(log), IO.File.ReadAllText(log).Trim(), "")
-        Finally
-            Environment.SetEnvironmentVariable("PATH", searchPath)
-            IO.Directory.Delete(dir, True)
-        End Try
-    End Function
-
     <Fact>
     Public Sub UserGuideOpensThePdfBesideTheProgram()
         HelpFormTests.RunWithHelp(Sub()

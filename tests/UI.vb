@@ -174,6 +174,71 @@ Public Module UI
         Return output.Trim()
     End Function
 
+    ''' <summary>
+    ''' Clicks opener; the steps run on its dialog T once the harness' timer tick is over, so that the
+    ''' message boxes they raise are answered too. True if they closed the dialog (else it is closed).
+    ''' </summary>
+    Public Function UseDialog(Of T As Form)(ByVal opener As Button, ByVal steps As Action(Of T)) As Boolean
+        Dim failure As Exception = Nothing, closed As Boolean = True
+        OnDialog(GetType(T).Name) = Sub(d)
+                                        d.BeginInvoke(New MethodInvoker(Sub()
+                                                                            Try
+                                                                                steps(DirectCast(d, T))
+                                                                            Catch ex As Exception
+                                                                                failure = ex
+                                                                            End Try
+                                                                            closed = Not d.Visible
+                                                                            If d.Visible Then d.Close()
+                                                                        End Sub))
+                                    End Sub
+        opener.PerformClick()
+        If failure IsNot Nothing Then Throw failure
+        Return closed
+    End Function
+
+    ''' <summary>
+    ''' Runs act with a stand-in xdg-open (the desktop's opener off Windows) first on PATH, and
+    ''' returns what it was asked to open.
+    ''' </summary>
+    Public Function Opened(ByVal act As Action) As String
+        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "opener" & Process.GetCurrentProcess().Id)
+        Dim log As String = IO.Path.Combine(dir, "log")
+        Dim searchPath As String = Environment.GetEnvironmentVariable("PATH")
+        IO.Directory.CreateDirectory(dir)
+        IO.File.WriteAllText(IO.Path.Combine(dir, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$@"" >> """ & log & """" & vbLf)
+        Process.Start(New ProcessStartInfo("chmod", "+x " & IO.Path.Combine(dir, "xdg-open")) With {.UseShellExecute = False}).WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", dir & ":" & searchPath)
+        Try
+            act()
+            For i As Integer = 1 To 30
+                If IO.File.Exists(log) Then Exit For
+                Pump(100)
+            Next
+            Return If(IO.File.Exists(log), IO.File.ReadAllText(log).Trim(), "")
+        Finally
+            Environment.SetEnvironmentVariable("PATH", searchPath)
+            IO.Directory.Delete(dir, True)
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' In the folder dialog the user opens Desktop, My Computer and the disk, then each folder of
+    ''' dir, and clicks OK.
+    ''' </summary>
+    Public Sub ChooseFolder(ByVal dir As String)
+        OnDialog("") = Sub(d)
+            Dim node As TreeNode = d.Controls.OfType(Of TreeView).First().Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "My Computer")
+            node.Expand()
+            node = node.Nodes(0)
+            For Each part As String In dir.Split({"/"c}, StringSplitOptions.RemoveEmptyEntries)
+                node.Expand()
+                node = node.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = part)
+            Next
+            node.TreeView.SelectedNode = node
+            d.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+        End Sub
+    End Sub
+
     ''' <summary>Runs pending events for a while, so timers and late paints happen.</summary>
     Public Sub Pump(Optional ByVal ms As Integer = 200)
         Dim until As Date = Now.AddMilliseconds(ms)

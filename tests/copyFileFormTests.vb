@@ -26,43 +26,9 @@ Public Class copyFileFormTests
         Return f
     End Function
 
-    ''' <summary>Clicks Copy; the steps run on the dialog once the harness' timer tick is over, so that the
-    ''' message boxes they raise are answered too. True if they closed the dialog (else it is closed).</summary>
     Private Function use(ByVal f As seeExternalForm, ByVal steps As Action(Of copyFileForm)) As Boolean
-        Dim failure As Exception = Nothing, closed As Boolean = True
-        OnDialog("copyFileForm") = Sub(d)
-            d.BeginInvoke(New MethodInvoker(Sub()
-                Try
-                    steps(DirectCast(d, copyFileForm))
-                Catch ex As Exception
-                    failure = ex
-                End Try
-                closed = Not d.Visible
-                If d.Visible Then d.Close()
-            End Sub))
-        End Sub
-        f.copyButton.PerformClick()
-        If failure IsNot Nothing Then Throw failure
-        Return closed
+        Return UseDialog(f.copyButton, steps)
     End Function
-
-    ''' <summary>
-    ''' In the folder dialog the user opens Desktop, My Computer and the disk, then each folder of
-    ''' dir, and clicks OK.
-    ''' </summary>
-    Private Sub chooseFolder(ByVal dir As String)
-        OnDialog("") = Sub(d)
-            Dim node As TreeNode = d.Controls.OfType(Of TreeView).First().Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "My Computer")
-            node.Expand()
-            node = node.Nodes(0)
-            For Each part As String In dir.Split({"/"c}, StringSplitOptions.RemoveEmptyEntries)
-                node.Expand()
-                node = node.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = part)
-            Next
-            node.TreeView.SelectedNode = node
-            d.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
-        End Sub
-    End Sub
 
     <Fact>
     Public Sub SelectedFilesAreCopiedToTheChosenFolder()

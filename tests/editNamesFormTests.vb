@@ -205,26 +205,13 @@ Public Class editNamesFormTests
                   Forms.topForm.go31()
                   ' The program is started from its own folder, where the build puts the file manager
                   ' stand-in; the desktop's opener is replaced by one that notes its argument.
-                  Dim opener As String = IO.Path.Combine(IO.Path.GetTempPath(), "t-opener")
-                  IO.Directory.CreateDirectory(opener)
-                  IO.File.WriteAllText(IO.Path.Combine(opener, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > " & opener & "/opened" & vbLf)
-                  Process.Start("chmod", "+x " & opener & "/xdg-open").WaitForExit()
-                  Dim path As String = Environment.GetEnvironmentVariable("PATH"), folder As String = Environment.CurrentDirectory
+                  Dim folder As String = Environment.CurrentDirectory
                   Try
-                      Environment.SetEnvironmentVariable("PATH", opener & ":" & path)
                       Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
-                      Forms.editNamesForm.explorerButton.PerformClick()
-                      Dim opened As String = IO.Path.Combine(opener, "opened")
-                      For i As Integer = 1 To 50
-                          If IO.File.Exists(opened) Then Exit For
-                          Pump(100)
-                      Next
+                      Assert.Equal(IO.Path.Combine(Home, "IxnonorFiles") & "/", Opened(AddressOf Forms.editNamesForm.explorerButton.PerformClick))
                       Assert.Empty(Messages.Skip(1))
-                      Assert.Equal(IO.Path.Combine(Home, "IxnonorFiles") & "/", IO.File.ReadAllText(opened).Trim())
                   Finally
-                      Environment.SetEnvironmentVariable("PATH", path)
                       Environment.CurrentDirectory = folder
-                      IO.Directory.Delete(opener, True)
                   End Try
               End Sub)
     End Sub

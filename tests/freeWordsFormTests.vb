@@ -12,24 +12,8 @@ Public Class freeWordsFormTests
         Return Forms.SearchGenForm
     End Function
 
-    ''' <summary>Clicks Previous; the steps run on the dialog once the harness' timer tick is over, so that the
-    ''' message boxes they raise are answered too. True if they closed the dialog (else it is closed).</summary>
     Private Function use(ByVal f As SearchGenForm, ByVal steps As Action(Of freeWordsForm)) As Boolean
-        Dim failure As Exception = Nothing, closed As Boolean = True
-        OnDialog("freeWordsForm") = Sub(d)
-            d.BeginInvoke(New MethodInvoker(Sub()
-                Try
-                    steps(DirectCast(d, freeWordsForm))
-                Catch ex As Exception
-                    failure = ex
-                End Try
-                closed = Not d.Visible
-                If d.Visible Then d.Close()
-            End Sub))
-        End Sub
-        f.previousButton.PerformClick()
-        If failure IsNot Nothing Then Throw failure
-        Return closed
+        Return UseDialog(f.previousButton, steps)
     End Function
 
     Private Function shown(ByVal d As freeWordsForm) As String

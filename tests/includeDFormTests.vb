@@ -18,24 +18,8 @@ Public Class includeDFormTests
         Return Forms.searchMyComputerForm
     End Function
 
-    ''' <summary>Clicks opener; the steps run on the dialog once the harness' timer tick is over, so that the
-    ''' message boxes they raise are answered too. True if they closed the dialog (else it is closed).</summary>
     Private Function use(ByVal opener As Button, ByVal steps As Action(Of includeDForm)) As Boolean
-        Dim failure As Exception = Nothing, closed As Boolean = True
-        OnDialog("includeDForm") = Sub(d)
-            d.BeginInvoke(New MethodInvoker(Sub()
-                Try
-                    steps(DirectCast(d, includeDForm))
-                Catch ex As Exception
-                    failure = ex
-                End Try
-                closed = Not d.Visible
-                If d.Visible Then d.Close()
-            End Sub))
-        End Sub
-        opener.PerformClick()
-        If failure IsNot Nothing Then Throw failure
-        Return closed
+        Return UseDialog(opener, steps)
     End Function
 
     ''' <summary>A mouse click on a set's name.</summary>

@@ -10,24 +10,6 @@ Public Class searchMyComputerFormTests
         End Get
     End Property
 
-    ''' <summary>
-    ''' In the folder dialog the user opens Desktop, My Computer and the disk, then each folder of
-    ''' dir, and clicks OK.
-    ''' </summary>
-    Private Sub chooseFolder(ByVal dir As String)
-        OnDialog("") = Sub(d)
-            Dim node As TreeNode = d.Controls.OfType(Of TreeView).First().Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "My Computer")
-            node.Expand()
-            node = node.Nodes(0)
-            For Each part As String In dir.Split({"/"c}, StringSplitOptions.RemoveEmptyEntries)
-                node.Expand()
-                node = node.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = part)
-            Next
-            node.TreeView.SelectedNode = node
-            d.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
-        End Sub
-    End Sub
-
     Private Function screen() As searchMyComputerForm
         AddFile("tree/report-a.txt", "alpha zebra")
         AddFile("tree/notes.txt", "zebra lion")
