@@ -181,6 +181,7 @@ Public Class LoginFormTests
         AddFile("a/one.txt", "x")
         WaitFor(Function() watchString.Contains("one.txt"))
         IO.File.Move(IO.Path.Combine(library, "a/one.txt"), IO.Path.Combine(library, "a/two.txt"))
+        WaitFor(Function() watchString.Contains("two.txt"))
         IO.Directory.Move(IO.Path.Combine(library, "a"), IO.Path.Combine(library, "b"))
         IO.File.Delete(IO.Path.Combine(library, "b/two.txt"))
         WaitFor(Function() watchString.Contains("b\two.txt"))
@@ -192,8 +193,8 @@ Public Class LoginFormTests
     End Sub
 
     ''' <summary>
-    ''' Mono reports a file renamed in its folder as created (new name) and deleted (old name), and a
-    ''' folder rename as renamed; Windows reports both as renamed.
+    ''' Mono reports a file renamed in its folder as renamed, or as created (new name) and deleted (old
+    ''' name) when the two halves of the move come apart; Windows reports it as renamed.
     ''' </summary>
     <Fact>
     Public Sub WatchersRecordFileAndFolderMoves()
@@ -205,8 +206,10 @@ Public Class LoginFormTests
         ' Recorded once, although the first login's watchers were there too.
         Assert.Equal(1, recorded.Split("|"c).Count(Function(e) e.StartsWith(entry("Dir-Created", "a"))))
         Assert.Contains(entry("File-Created", "a\one.txt"), recorded)
-        Assert.Contains(entry("File-Created", "a\two.txt"), recorded)
-        Assert.Contains(entry("File-Deleted", "a\one.txt"), recorded)
+        If Not recorded.Contains(entry("File-Renamed", "a\one.txt")) Then
+            Assert.Contains(entry("File-Created", "a\two.txt"), recorded)
+            Assert.Contains(entry("File-Deleted", "a\one.txt"), recorded)
+        End If
         Assert.Contains(entry("Dir-Renamed", "a") & "a" & ChrW(30) & " To " & ChrW(30) & folder.TrimEnd("/"c) & "\IxnonorFiles\b", recorded)
         Assert.Contains(entry("File-Deleted", "b\two.txt"), recorded)
         ' Exit warned about them before the program ended.
