@@ -10,7 +10,6 @@ Imports System.Text.RegularExpressions
 Namespace Global.System.Data.OleDb
 
     Public Class OleDbConnection
-        Implements IDisposable
         Private connectionText As String = ""
         Friend sqlite As SqliteConnection
 
@@ -54,10 +53,6 @@ Namespace Global.System.Data.OleDb
         Public Sub Close()
             If sqlite IsNot Nothing Then sqlite.Close()
         End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Close()
-        End Sub
     End Class
 
     Public Class OleDbParameterCollection
@@ -70,15 +65,11 @@ Namespace Global.System.Data.OleDb
 
     Public Class OleDbCommand
         Implements IDisposable
-        Public Property CommandText As String
-        Public Property Connection As OleDbConnection
+        Friend Property CommandText As String
+        Friend Property Connection As OleDbConnection
         Public ReadOnly Property Parameters As New OleDbParameterCollection
 
         Public Sub New()
-        End Sub
-
-        Public Sub New(ByVal cmdText As String)
-            CommandText = cmdText
         End Sub
 
         Public Sub New(ByVal cmdText As String, ByVal connection As OleDbConnection)
