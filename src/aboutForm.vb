@@ -58,8 +58,7 @@ err_Renamed:
             Exit Sub
         End If
         ' Only reached once the typed key matches the installed one, ignoring case.
-        ' Mono does not hand a web address to the desktop's opener, so off Windows xdg-open is started with it.
-        If IO.Path.DirectorySeparatorChar = "\" Then proc = Process.Start("http://www.vendor.example/ixnonor/members.php?license=" & licenseText.Text) Else proc = Process.Start("xdg-open", """http://www.vendor.example/ixnonor/members.php?license=" & licenseText.Text & """")
+        search.viewExternalFile("http://www.vendor.example/ixnonor/members.php?license=" & licenseText.Text)
         Exit Sub
 err_Renamed:
 888:    MsgBox(Me.Name & ":" & MethodInfo.GetCurrentMethod().Name & "::" & Err.Description)
@@ -68,8 +67,7 @@ err_Renamed:
         On Error GoTo err_Renamed
 
         Dim siteoHome As Process
-        ' Off Windows through xdg-open, as in RegisterButton_Click.
-        If IO.Path.DirectorySeparatorChar = "\" Then siteoHome = Process.Start("http://www.vendor.example/ixnonor") Else siteoHome = Process.Start("xdg-open", "http://www.vendor.example/ixnonor")
+        search.viewExternalFile("http://www.vendor.example/ixnonor")
         Exit Sub
 err_Renamed:
 888:    MsgBox(Me.Name & ":" & MethodInfo.GetCurrentMethod().Name & "::" & Err.Description)
