@@ -172,7 +172,8 @@ Public Class ClassSearch
                 Dim stringxx() As String
 
 
-                stringxx = Split(indexIdString, ",")
+                ' The empty ends of a stored ",2,4," are no values.
+                stringxx = Split(Trim(indexIdString).Trim(","c), ",")
                 For Each Item In stringxx
                     found = False
                     n = 0

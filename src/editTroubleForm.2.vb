@@ -190,9 +190,8 @@ Partial Public Class editTroubleForm
 			Exit Sub
 		End If
 		Do While validFilesS.SelectedItems.Count > 0
-			' Removing the first selected index repeatedly clears the whole selection, because
-			' indices shift after each removal.
-			validFilesS.Items.RemoveAt(validFilesS.SelectedIndices(0))
+			' Removing the last selected index keeps the indices of the rest from shifting.
+			validFilesS.Items.RemoveAt(validFilesS.SelectedIndices(validFilesS.SelectedIndices.Count - 1))
 		Loop 
 		
 	End Sub
@@ -247,7 +246,7 @@ Partial Public Class editTroubleForm
 			Exit Sub
 		End If
 		Do While invalidList.SelectedItems.Count > 0
-			invalidList.Items.RemoveAt(invalidList.SelectedIndices(0))
+			invalidList.Items.RemoveAt(invalidList.SelectedIndices(invalidList.SelectedIndices.Count - 1))
 		Loop 
 		
 	End Sub
@@ -386,7 +385,7 @@ Partial Public Class editTroubleForm
             Exit Sub
         End If
         Do While validFilesT.SelectedItems.Count > 0
-            validFilesT.Items.RemoveAt(validFilesT.SelectedIndices(0))
+            validFilesT.Items.RemoveAt(validFilesT.SelectedIndices(validFilesT.SelectedIndices.Count - 1))
         Loop
 
     End Sub
@@ -517,15 +516,14 @@ Partial Public Class editTroubleForm
         ' Removal waits until every pair has been copied, because the loop above reads the
         ' selections by position.
         If removeSCheck.Checked Then 'take off from source list
-            ' Removing SelectedIndices(0) each time works even though the remaining indices shift
-            ' after every removal.
+            ' Removing the last selected index each time keeps the remaining indices from shifting.
             Do While Listz.SelectedItems.Count > 0
-                Listz.Items.RemoveAt(Listz.SelectedIndices(0))
+                Listz.Items.RemoveAt(Listz.SelectedIndices(Listz.SelectedIndices.Count - 1))
             Loop
         End If
         If removeTCheck.Checked Then 'take off from target list
             Do While validFilesT.SelectedItems.Count > 0
-                validFilesT.Items.RemoveAt(validFilesT.SelectedIndices(0))
+                validFilesT.Items.RemoveAt(validFilesT.SelectedIndices(validFilesT.SelectedIndices.Count - 1))
             Loop
         End If
         daComms.Dispose()

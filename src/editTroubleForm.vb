@@ -235,10 +235,10 @@ Partial Public Class editTroubleForm
             Return
         End If
 
-        ' Each pass takes the first selected item and then removes it. That shrinks SelectedItems,
-        ' which is what ends the loop.
+        ' Each pass takes the last selected item and then removes it, so the indices of the rest stay
+        ' as they are. That shrinks SelectedItems, which is what ends the loop.
         While invalidFiles.SelectedItems.Count > 0
-            doc = CType(invalidFiles.SelectedItems(0), ClassData.fileClassFileName)
+            doc = CType(invalidFiles.SelectedItems(invalidFiles.SelectedItems.Count - 1), ClassData.fileClassFileName)
 
             docId = CLng(doc.getDocId())
             ' Runs before the row is deleted, while the docId still exists in tIndex.
@@ -250,7 +250,7 @@ Partial Public Class editTroubleForm
             oCom.ExecuteNonQuery()
             ' If an error occurs, entries deleted so far stay deleted and stay off the list; the
             ' rest remain selected.
-            invalidFiles.Items.RemoveAt(invalidFiles.SelectedIndices(0))
+            invalidFiles.Items.RemoveAt(invalidFiles.SelectedIndices(invalidFiles.SelectedIndices.Count - 1))
         End While
         currentSelection.Items.Clear()
         MsgBox("Delete Finished.")

@@ -91,10 +91,9 @@ Public Class freeWordsForm
             MsgBox("No words selected.")
             Exit Sub
         End If
-        ' Always removing the first selected index copes with the indices shifting after each
-        ' removal.
+        ' Always removing the last selected index keeps the other indices from shifting.
         Do While freeWordsList.SelectedItems.Count > 0
-            freeWordsList.Items.RemoveAt(freeWordsList.SelectedIndices(0))
+            freeWordsList.Items.RemoveAt(freeWordsList.SelectedIndices(freeWordsList.SelectedIndices.Count - 1))
         Loop
         freeWords.Items.Clear()
         ' The list is rebuilt in reverse so that freeWords keeps its oldest-first order.

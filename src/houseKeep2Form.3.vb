@@ -142,6 +142,8 @@ Err1:
       updProfile.Parameters.AddWithValue("@virtualIxnonorDir", ixnonorDirText.Text)
     End If
     updProfile.ExecuteNonQuery()
+    mycomputerSearch = myComputerCombo.SelectedIndex
+    explorerOff = explorerCombo.SelectedIndex
     MsgBox("System Profile Saved.")
 
     If changeButton.Enabled And UCase(ixnonorDirText.Text) <> UCase(ixnonorFilesDir) Then
@@ -194,13 +196,13 @@ Err1:
     Else
       ' user thinks that are the same thing
       If Mid(myNewDir, Len(myNewDir), 1) <> "\" Then myNewDir = myNewDir & "\"
-      If UCase(myNewDir) = UCase(ixnonorFilesDir) Then
+      If UCase(Replace(myNewDir, IO.Path.DirectorySeparatorChar, "\")) = UCase(Replace(ixnonorFilesDir, IO.Path.DirectorySeparatorChar, "\")) Then
         MsgBox("New Directory same as Existing. No change needed.")
         Exit Sub
       End If
       ' InStr returning 1 means the current directory starts with the new one, so the new folder
       ' is the current one or a parent of it.
-      If InStr(UCase(ixnonorFilesDir), UCase(myNewDir)) = 1 Then
+      If InStr(UCase(Replace(ixnonorFilesDir, IO.Path.DirectorySeparatorChar, "\")), UCase(Replace(myNewDir, IO.Path.DirectorySeparatorChar, "\"))) = 1 Then
         ' still working -- moving to a new directory
         response = MsgBox("Change to Parent Directory of existing one. Change accepted. " & vbCrLf & "System needs to Save now and then close down. You will need to lock in again. Proceed?", vbYesNo)
         If response = vbNo Then Exit Sub
@@ -209,7 +211,7 @@ Err1:
         ixnonorDirText.Text = myNewDir
         'new dir
 
-        myNewDir = Replace(ixnonorFilesDir, myNewDir, "", 1)
+        myNewDir = Replace(Replace(ixnonorFilesDir, IO.Path.DirectorySeparatorChar, "\"), Replace(myNewDir, IO.Path.DirectorySeparatorChar, "\"), "", 1)
         'relative path 
 
         messageLabel.Visible = True

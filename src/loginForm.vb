@@ -391,7 +391,7 @@ L0:
             If directory <> "Default" Then
                 ixnonorDir = directory
             Else
-                ixnonorDir = ixnonorFilesDir
+                ixnonorDir = defaultIxnonorDir
 
             End If
             database.setIxnonorFilesDir(ixnonorDir)
@@ -425,6 +425,9 @@ L0:
             Dim directory1 As String = Replace(ixnonorCombinedDir.Items(k), "\", IO.Path.DirectorySeparatorChar)
             ReDim Preserve fileSystemWatchers(k)
             fileSystemWatchers(k) = New FileSystemWatcher(directory1, "*.*")
+            ' Events run one at a time on the thread of topForm, which lives for the whole session:
+            ' the handlers share watchString and systemFileId.
+            fileSystemWatchers(k).SynchronizingObject = topForm
 
             'Make sure to watch subdirectories
             fileSystemWatchers(k).IncludeSubdirectories = True
@@ -444,6 +447,7 @@ L0:
 
             ReDim Preserve dirSystemWatchers(k)
             dirSystemWatchers(k) = New FileSystemWatcher(directory1, "*.*")
+            dirSystemWatchers(k).SynchronizingObject = topForm
 
             'Make sure to watch subdirectories
             dirSystemWatchers(k).IncludeSubdirectories = True

@@ -328,7 +328,7 @@ err_:
             rejectWordList.Items.RemoveAt(rejectWordList.SelectedIndex)
         Else
             Do While rejectWordList.SelectedItems.Count > 0
-                rejectWordList.Items.Remove(rejectWordList.SelectedItems(0))
+                rejectWordList.Items.Remove(rejectWordList.SelectedItems(rejectWordList.SelectedItems.Count - 1))
             Loop
         End If
         listchangedEx = True

@@ -223,7 +223,7 @@ nextRec:
             Exit Sub
         End If
         Do While candFiles.SelectedItems.Count > 0
-            candFiles.Items.RemoveAt(candFiles.SelectedIndices(0))
+            candFiles.Items.RemoveAt(candFiles.SelectedIndices(candFiles.SelectedIndices.Count - 1))
         Loop
         messageLabel.Text = ""
     End Sub

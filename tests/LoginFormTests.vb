@@ -216,6 +216,7 @@ Public Class LoginFormTests
         Assert.StartsWith("There have been some file movements", ending.Trim().Split(ChrW(10)).Last())
     End Sub
 
+    ''' <summary>Issue 18: files created while a folder is renamed are all recorded, one event at a time.</summary>
     <Fact>
     Public Sub RecordedFolderRenameIsAppliedByTheNextUpdate()
         RunUI(Sub()
@@ -223,9 +224,36 @@ Public Class LoginFormTests
                   StartProgram()
                   Login("IXNONOR", "ixnonor")
                   UpdateIxnonor()
+                  For i As Integer = 1 To 20
+                      AddFile("new" & i & ".txt", "x")
+                  Next
+                  IO.Directory.Move(IO.Path.Combine(Home, "IxnonorFiles/a"), IO.Path.Combine(Home, "IxnonorFiles/b"))
+                  WaitFor(Function() watchString.Contains("Dir-Renamed") And watchString.Contains("new20.txt"))
+                  Forms.editNamesForm.updateIxnonorButton.PerformClick()
+                  Assert.DoesNotContain(Messages, Function(m) m.Contains("::"))
+                  Assert.Equal("1|b\one.txt|21", Db("select docId, fileFullName, (select count(*) from tIndex) from tIndex where fileName = 'one.txt'"))
+              End Sub)
+    End Sub
+
+    ''' <summary>Issue 18: logged in to a database with its own folder, the default folder is watched too.</summary>
+    <Fact>
+    Public Sub DefaultFolderIsWatchedFromADatabaseWithItsOwnFolder()
+        RunUI(Sub()
+                  AddFile("a/one.txt", "x")
+                  StartProgram()
+                  Login("IXNONOR", "ixnonor")
+                  UpdateIxnonor()
+                  Dim own As String = IO.Path.Combine(Home, "database", "Own")
+                  IO.Directory.CreateDirectory(IO.Path.Combine(own, "files"))
+                  IO.File.Copy(IO.Path.Combine(Home, "database/blankIxnonor/ixnonor.accdb"), IO.Path.Combine(own, "ixnonor.accdb"))
+                  TopDb("insert into tDatabase (databaseId, databaseName, subdirectoryName) values (2, 'Own', 'Own'); attach '" & own & "/ixnonor.accdb' as o; update o.tParams set virtualIxnonorDir = '" & own & "/files\'")
+                  Forms.topForm.HomeToolStripMenuItem.PerformClick()
+                  Forms.loginForm.databaseCombo.SelectedIndex = 0
+                  Login("IXNONOR", "ixnonor")
+                  Assert.Equal("Ixnonor: Own", Forms.topForm.Text)
                   IO.Directory.Move(IO.Path.Combine(Home, "IxnonorFiles/a"), IO.Path.Combine(Home, "IxnonorFiles/b"))
                   WaitFor(Function() watchString.Contains("Dir-Renamed"))
-                  Forms.editNamesForm.updateIxnonorButton.PerformClick()
+                  UpdateIxnonor()
                   Assert.Equal("1|b\one.txt", Db("select docId, fileFullName from tIndex"))
               End Sub)
     End Sub

@@ -158,7 +158,7 @@ Public Module UI
 
     ''' <summary>Index > Copy Files & Update Ixnonor, then Update IXNONOR.</summary>
     Public Sub UpdateIxnonor()
-        Thread.Sleep(300)   ' the file watchers record what the test did to the library first
+        Pump(300)   ' the file watchers record what the test did to the library first
         Forms.topForm.go31()
         Forms.editNamesForm.updateIxnonorButton.PerformClick()
     End Sub

@@ -169,6 +169,7 @@ Public Class editNamesFormTests
                   UpdateIxnonor()
                   AddFile("b.txt", "lion")
                   AddFile("sub/c.txt", "tiger")
+                  Pump(300)
                   Dim f As editNamesForm = Forms.editNamesForm
                   For Each stage As String In {"Validating", "Total files:"}
                       Dim cancel As EventHandler = Sub(s, e) If f.messageLabel.Text.StartsWith(stage) Then f.cancelSearchButton.PerformClick()

@@ -75,23 +75,27 @@ Public Class editTroubleFormTests
               End Sub)
     End Sub
 
+    ''' <summary>Issue 18: exactly the selected rows go, also when they are not side by side.</summary>
     <Fact>
     Public Sub DeleteInvalidsNeedsPasswordAndRemovesRows()
         RunUI(Sub()
-                  open({"sub/a.txt", "sub/b.txt"}, "sub/b.txt")
+                  open({"sub/a.txt", "sub/b.txt", "sub/c.txt", "sub/d.txt", "sub/e.txt"}, "sub/b.txt", "sub/c.txt", "sub/d.txt", "sub/e.txt")
                   Dim a As String = Db("select docId from tIndex where fileName = 'a.txt'"), b As String = Db("select docId from tIndex where fileName = 'b.txt'")
                   Db("insert into tKeywords (keywordId, keyword, docIds) values (1, 'fruit', '," & a & "," & b & ",'); update tSelection set selection = '" & b & "," & a & "'")
                   Dim f As editTroubleForm = Forms.editTroubleForm
                   f.findInValidButton.PerformClick()
-                  f.invalidFiles.SetSelected(0, True)
+                  f.sortInvalidButton.PerformClick()
+                  For Each i As Integer In {0, 1, 3}
+                      f.invalidFiles.SetSelected(i, True)
+                  Next
                   f.pwText.Text = "no"
                   f.deleteInValidButton.PerformClick()
                   Assert.Equal("Incorrect Password. Password is: sure", Messages.Last())
                   f.pwText.Text = "Sure"
                   f.deleteInValidButton.PerformClick()
                   Assert.Equal("Delete Finished.", Messages.Last())
-                  Assert.Equal(0, f.invalidFiles.Items.Count)
-                  Assert.Equal("a.txt", Db("select fileName from tIndex"))
+                  Assert.Equal("d.txt", names(f.invalidFiles))
+                  Assert.Equal("a.txt" & vbLf & "d.txt", Db("select fileName from tIndex order by fileName"))
                   Assert.Equal("," & a & ",|" & a, Db("select docIds from tKeywords where keywordId = 1") & "|" & Db("select selection from tSelection"))
               End Sub)
     End Sub

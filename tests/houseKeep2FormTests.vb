@@ -261,11 +261,19 @@ Public Class houseKeep2FormTests
                       .saveRestrictionButton.PerformClick()
                       Assert.Equal("System Profile Saved.", Messages.Last())
                       Assert.Equal("1,1|Default", Db("select databaseparams || '|' || virtualIxnonorDir from tParams"))
+                      .exitButton.PerformClick()
+                  End With
+                  ' Issue 18: the reopened screen shows the saved options.
+                  Forms.topForm.go47()
+                  With Forms.houseKeep2Form
+                      Assert.Equal({1, 1}, {.myComputerCombo.SelectedIndex, .explorerCombo.SelectedIndex})
+                      .TabControl1.SelectedIndex = 2
                       Answers.Enqueue(MsgBoxResult.Yes)
                       .changeButton.PerformClick()
                       Assert.Equal("Incorrect Password, Password is sure", Messages.Last())
                       .passwordText.Text = "sure"
-                      For Each c As String() In {New String() {IO.Path.Combine(Home, "database"), "Change Not accepted." & vbCrLf & "Validity Percentage of file Names after changed: 0"},
+                      For Each c As String() In {New String() {IO.Path.Combine(Home, "IxnonorFiles"), "New Directory same as Existing. No change needed."},
+                                                 New String() {IO.Path.Combine(Home, "database"), "Change Not accepted." & vbCrLf & "Validity Percentage of file Names after changed: 0"},
                                                  New String() {moved, "Change accepted. Click Save Later. " & vbCrLf & "Validity Percentage of file Names after changed: 100"}}
                           Dim folder As String = c(0)
                           Answers.Enqueue(MsgBoxResult.Yes)

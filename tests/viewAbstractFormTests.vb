@@ -6,10 +6,12 @@ Public Class viewAbstractFormTests
     Public Sub ShowsNameClassifierValuesAndAbstractAndCloses()
         RunUI(Sub()
                   AddFile("a.txt", "zebra")
+                  Db("insert into tableNames (tableId, tableName, tableLabel, tableOrder, suppress, fieldName, tableType) values (2, 'table2', 'Dept', 1, 0, 'index2', 2); " &
+                     "insert into table2 (indexId, indexName, indexOrder) values (2, 'Finance', 2), (3, 'Legal', 3)")
                   StartProgram()
                   Login("IXNONOR", "ixnonor")
                   UpdateIxnonor()
-                  Db("update tIndex set index1 = '1'")
+                  Db("update tIndex set index1 = '1', index2 = ',2,3,'")
                   IO.File.Delete(IO.Path.Combine(Home, "IxnonorFiles", "a.txt"))
                   Forms.topForm.go41()
                   Forms.editTroubleForm.findInValidButton.PerformClick()
@@ -21,7 +23,8 @@ Public Class viewAbstractFormTests
                                                      v.exitButton.PerformClick()
                                                  End Sub
                   Forms.editTroubleForm.viewInValidButton.PerformClick()
-                  Assert.Equal({"a.txt", "Category: ..........Others" & vbCrLf, "a.txt" & vbCrLf & "zebra"}, shown)
+                  ' Issue 18: a multi-value classifier shows its values only, not "Not Classified" for its ends.
+                  Assert.Equal({"a.txt", "Category: ..........Others" & vbCrLf & "Dept: " & StrDup(14, ".") & "Finance" & vbNewLine & StrDup(20, ".") & "Legal" & vbCrLf, "a.txt" & vbCrLf & "zebra"}, shown)
                   Assert.False(Forms.viewAbstractForm.Visible)
               End Sub)
     End Sub
