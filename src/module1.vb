@@ -467,8 +467,8 @@ Module Module1
     ''' <summary>
     ''' Turns the raw watchString into a list of actions. Entries are separated by "|" and their
     ''' fields by ChrW(30), and the last field of each entry is a time value. Only entries newer
-    ''' than watchTime are kept. A delete followed at once by a create with the same time value is
-    ''' merged into one "Moved" entry.
+    ''' than watchTime are kept. A delete and a create of the same kind with the same time value, next
+    ''' to each other in either order, are merged into one "Moved" entry.
     ''' </summary>
     Private Sub transformWatchString(ByRef watchList As ListBox, ByVal watchTime As Double)
         Dim watchString1 As String = ""
@@ -524,7 +524,16 @@ Module Module1
                                 watchList.Items.Add(members(i))
                             End If
                         Case "DIR-CREATED", "FILE-CREATED"
-                            watchList.Items.Add(members(i))
+                            ' Mono reports a move as created (new path) then deleted (old path);
+                            ' that pair is merged into the same Moved entry.
+                            Dim kind As String = Split(UCase(Trim(m2(0))), "-")(0)
+                            Dim nd As String() = Split(members(i + 1), chrw(30))
+                            If UCase(Trim(nd(0))) = kind & "-DELETED" And nd(UBound(nd)) = Trim(m2(UBound(m2))) Then
+                                watchList.Items.Add(kind & "-Moved " + chrw(30) + nd(1) + chrw(30) + nd(2) + chrw(30) + " To " + chrw(30) + m2(1) + chrw(30) + m2(2))
+                                i += 1
+                            Else
+                                watchList.Items.Add(members(i))
+                            End If
                     End Select
                 End If
             End If

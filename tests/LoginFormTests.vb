@@ -257,4 +257,23 @@ Public Class LoginFormTests
                   Assert.Equal("1|b\one.txt", Db("select docId, fileFullName from tIndex"))
               End Sub)
     End Sub
+
+    ''' <summary>Issue 21: Mono reports a move as created (new path) then deleted (old path).</summary>
+    <Fact>
+    Public Sub MovedFileKeepsItsIdAndAbstract()
+        RunUI(Sub()
+                  AddFile("finance/memo.txt", "x")
+                  AddFile("contracts/other.txt", "y")
+                  StartProgram()
+                  Login("IXNONOR", "ixnonor")
+                  UpdateIxnonor()
+                  Db("update tIndex set abstract = 'Budget memo', abstractUpdated = 20200101000000 where fileName = 'memo.txt'")
+                  Dim id As String = Db("select docId from tIndex where fileName = 'memo.txt'")
+                  IO.File.Move(IO.Path.Combine(Home, "IxnonorFiles/finance/memo.txt"), IO.Path.Combine(Home, "IxnonorFiles/contracts/memo.txt"))
+                  WaitFor(Function() watchString.Contains("finance\memo.txt"))
+                  Forms.editNamesForm.updateIxnonorButton.PerformClick()
+                  Assert.EndsWith("Number of New files: 0" & vbNewLine & "Current Selections cleared.", Messages.Last())
+                  Assert.Equal(id & "|contracts\memo.txt|Budget memo", Db("select docId, fileFullName, abstract from tIndex where fileName = 'memo.txt'"))
+              End Sub)
+    End Sub
 End Class
