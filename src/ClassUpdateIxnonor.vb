@@ -140,9 +140,11 @@ Public Class ClassUpdateIxnonor
                 indexedDate = reader("indexedDate")
                 abstractUpdated = reader("abstractUpdated")
                 storedAbstract = reader("abstract")
+                reader.Close()
 
             Else
                 added = False
+                reader.Close()
                 If useDeletedCheck = True Then
                     If docIdList.Count > 0 Then
                         docId = docIdList.Item(0)
@@ -434,6 +436,7 @@ Public Class ClassUpdateIxnonor
                         Dr.Read()
                         fileText = fileText & " " & Dr.Item("abstract")
                     End If
+                    Dr.Close()
                     Dr = Nothing
                 End If
 
