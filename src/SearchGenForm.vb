@@ -543,6 +543,7 @@ Public Class SearchGenForm
                 End If
             End While
 
+            reader.Close()
             reader = Nothing
             adaptor.SelectCommand.Dispose()
         End If
@@ -599,12 +600,14 @@ Public Class SearchGenForm
                 ' added.
                 If abort Then
                     msgStr = "Search discontinued." & Chr(13) & Chr(10)
+                    reader.Close()
                     reader = Nothing
                     adaptor.SelectCommand.Dispose()
                     GoTo 666
                 End If
                 If candFiles2.Items.Count >= maxRecord2 Then
                     msgStr = "Max. number of " & maxRecord2 & " records reached." & Chr(13) & Chr(10)
+                    reader.Close()
                     reader = Nothing
                     adaptor.SelectCommand.Dispose()
                     GoTo 666
@@ -629,6 +632,7 @@ Public Class SearchGenForm
                     Application.DoEvents()
                 End If
             End While
+            reader.Close()
             reader = Nothing
             adaptor.SelectCommand.Dispose()
         End If
@@ -681,6 +685,7 @@ Public Class SearchGenForm
         adaptor.Dispose()
         Exit Sub
 888:
+        If reader IsNot Nothing AndAlso Not reader.IsClosed Then reader.Close()
         fixButtons(1)
         MsgBox(Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod().Name() & "::" & Err.Description)
     End Sub

@@ -205,12 +205,14 @@ Namespace Global.System.Data.OleDb
         End Property
 
         Public Function Read() As Boolean
+            If IsClosed Then Throw New InvalidOperationException("Invalid attempt to Read when reader is closed.")
             current += 1
             Return current < rows.Count
         End Function
 
         Default Public ReadOnly Property Item(ByVal name As String) As Object
             Get
+                If IsClosed Then Throw New InvalidOperationException("Invalid attempt to read when reader is closed.")
                 For i As Integer = 0 To names.Count - 1
                     If String.Compare(names(i), name, True) = 0 Then Return rows(current)(i)
                 Next
@@ -225,7 +227,10 @@ Namespace Global.System.Data.OleDb
         End Property
 
         Public Sub Close()
+            IsClosed = True
         End Sub
+
+        Public Property IsClosed As Boolean
     End Class
 
     Public Class OleDbDataAdapter
