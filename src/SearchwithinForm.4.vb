@@ -208,15 +208,18 @@ Partial Public Class SearchwithinForm
             Loop
         End If
 
+        dtrIxnonorTable.Close()
         dtrIxnonorTable = Nothing
         updateIxnonorClass.SelectCommand.Dispose()
         ' on end while
 666:
+        If dtrIxnonorTable IsNot Nothing Then dtrIxnonorTable.Close()
         fixButtons(1)
         MsgBox("Number of files removed: " & CStr(number))
         Exit Sub
 
 888:
+        If dtrIxnonorTable IsNot Nothing Then dtrIxnonorTable.Close()
         fixButtons(1)
         MsgBox(Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name & "::" & Err.Description)
 
