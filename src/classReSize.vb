@@ -126,7 +126,11 @@ error_handler:
             Dim n As New Bitmap(controlObject.Width, controlObject.Height)
             Dim g As Graphics = Graphics.FromImage(n)
             g.DrawImage(b, 0, 0, n.Width + 1, n.Height + 1)
+            g.Dispose()
+            b.Dispose()
+            Dim old As Image = po.Image
             po.Image = n
+            old.Dispose()
 
         Catch
 
@@ -184,8 +188,8 @@ error_handler:
             For q = 0 To .Controls.Count - 1
                 .Controls(q).Width = originalSizes(0).widths(q) * currentZoomSize
                 .Controls(q).Height = originalSizes(0).heights(q) * currentZoomSize
-                ' Mode 0 with index 0 reads originalSizes(0).fontSize. recordOriginalSizes never
-                ' sets it, so it is 0 and lands in the lowest size step.
+                ' Mode 0 with index 0 reads originalSizes(0).fontSize, which recordOriginalSizes
+                ' sets from the main form's font.
                 .Controls(q).Font = getChangeFont(My.Forms.topForm.Controls(q).Font, 0, 0, 0)
                 .Controls(q).Left = originalSizes(0).lefts(q) * currentZoomSize
                 .Controls(q).Top = originalSizes(0).tops(q) * currentZoomSize
@@ -386,10 +390,12 @@ error_handler:
         originalSizes(0).height = tF.Height
         originalSizes(0).left = tF.Left
         originalSizes(0).top = tF.Top
+        originalSizes(0).fontSize = tF.Font.Size
         ReDim originalSizes(0).widths(tF.Controls.Count - 1)
         ReDim originalSizes(0).heights(tF.Controls.Count - 1)
         ReDim originalSizes(0).lefts(tF.Controls.Count - 1)
         ReDim originalSizes(0).tops(tF.Controls.Count - 1)
+        ReDim originalSizes(0).subControls(0)
 
         Dim q As Int32
         For q = 0 To tF.Controls.Count - 1
@@ -423,7 +429,7 @@ error_handler:
                ti.Name <> "IClassFactory" Then
                 Try   ' Problems with certain dll
 
-                    If ti.BaseType.ToString = "System.Windows.Forms.Form" Then
+                    If ti.BaseType IsNot Nothing AndAlso ti.BaseType.ToString = "System.Windows.Forms.Form" Then
                         ' This needs a parameterless constructor. Only types whose direct base is
                         ' Form get here, and topForm is skipped because it already holds index 0.
                         myInstance = Activator.CreateInstance(ti)
@@ -459,15 +465,16 @@ error_handler:
                                 End If
                             Next
 
-                            myInstance = Nothing
                         End If
+                        myInstance.Dispose()
+                        myInstance = Nothing
 
                     End If
 
 
                 Catch
                     ' A failure on one type shows its name and the loop moves to the next type.
-                    MsgBox(ti.Name, " " & formIndex)
+                    MsgBox(ti.Name & " " & formIndex)
                 End Try
 
             End If
