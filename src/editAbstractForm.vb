@@ -179,6 +179,9 @@ Public Class editAbstractForm
         Exit Sub
 888:
         MsgBox(Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name() & "::" & Err.Description)
+        If dr IsNot Nothing Then dr.Close()
+        If adp.SelectCommand IsNot Nothing Then adp.SelectCommand.Dispose()
+        adp.Dispose()
     End Sub
 
     Private Sub currentFiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles currentFiles.Click
@@ -187,6 +190,12 @@ Public Class editAbstractForm
             ' the new abstract.
             loadAbstractButton_Click(sender, e)
         Else
+            If listChanged Then
+                If MsgBox("Changes in Abstract not yet saved. Proceed with next? ", MsgBoxStyle.YesNo) = vbNo Then
+                    currentFiles.SelectedIndex = currentIndex
+                    Exit Sub
+                End If
+            End If
             abstractText.Text = ""
             listChanged = False
         End If
