@@ -164,9 +164,13 @@ Partial Public Class editTroubleForm
                 If includeFile(fileNameIn) Then
                     listIn.Items.Add(doc)
                     If listIn.Items.Count >= maxNum Then
+                        oComIn = New OleDb.OleDbCommand("Update tIndex set suppress = 1 where docId = ?", con)
+                        oComIn.Parameters.AddWithValue("@docId", resultIn("docId"))
+                        oComIn.ExecuteNonQuery()
+                        oComIn.Dispose()
                         MsgBox("Max. reached.")
-                        ' Leaving here skips the suppress update and counter for this last listed
-                        ' row.
+                        ' Leaving here skips the counter for this last listed row; its suppress
+                        ' update is done just above.
                         Exit While
                     End If
                 End If
@@ -191,6 +195,7 @@ Partial Public Class editTroubleForm
 
         End While
 666:
+        If resultIn IsNot Nothing Then resultIn.Close()
         resultIn = Nothing
 
         daInValidA.Dispose()
@@ -206,6 +211,7 @@ Partial Public Class editTroubleForm
         Return
 
 888:
+        If resultIn IsNot Nothing Then resultIn.Close()
         If tabIndex = 1 Then
             fixButtons1(1)
         Else

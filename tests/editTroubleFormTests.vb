@@ -49,9 +49,11 @@ Public Class editTroubleFormTests
                   Assert.Equal("a.txt", names(f.invalidFiles))
                   f.invalidOptionCombo.SelectedIndex = 2
                   f.maxCombo1.Text = "2"
+                  Db("update tIndex set suppress = 0")
                   f.findInValidButton.PerformClick()
                   Assert.Equal("Max. reached.", Messages.Last())
                   Assert.Equal(2, f.invalidFiles.Items.Count)
+                  Assert.Equal("2", Db("select count(*) from tIndex where suppress = 1"))
               End Sub)
     End Sub
 
