@@ -199,6 +199,7 @@ Public Class excludeDForm
         Else
             MsgBox("No Dirs Retrived. ")
         End If
+        dr.Close()
         dr = Nothing
         da.SelectCommand.Dispose()
         ' With "and Exit" checked, the dialog closes only after a successful retrieve.
@@ -317,6 +318,7 @@ Public Class excludeDForm
         da.SelectCommand = New OleDb.OleDbCommand("select folderId from texcludeD order by folderId ", con)
         dr = da.SelectCommand.ExecuteReader
         id = getNextId(dr, 1)
+        dr.Close()
         Dim cmd As New OleDb.OleDbCommand("Insert into tExcludeD (folderName, excludeD, userId, folderId) values (?,?, " & _
             userId & "," & id & ")" _
         , con)
@@ -392,7 +394,7 @@ Public Class excludeDForm
         While dr.Read
 
             updateOk = 0
-            folder = dr("excludeD")
+            If IsDBNull(dr("excludeD")) Then folder = "" Else folder = dr("excludeD")
             If Len(folder) > 0 Then
                 ' Every stored path that no longer exists is dropped and counted, including blank
                 ' entries, since Directory.Exists("") is False. For example, "C:\a", "C:\gone",
@@ -423,10 +425,12 @@ Public Class excludeDForm
         End While
         MsgBox("Updated. Number of Invalid directories removed= " & numRemoved)
 
+        dr.Close()
         dr = Nothing
         da.SelectCommand.Dispose()
         Exit Sub
 888:
+        If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
         MsgBox(Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name & "::" & Err.Description)
     End Sub
 
