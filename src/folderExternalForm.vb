@@ -254,6 +254,7 @@ Public Class folderExternalForm
 			MsgBox(" No files Retrived ..")
 		End If
 
+		dr.Close()
 		da.SelectCommand.Dispose()
 		dr = Nothing
 		' CheckBox1 sits between Save and Retrieve, and only one of those is visible. It closes
@@ -261,6 +262,7 @@ Public Class folderExternalForm
 		If CheckBox1.Checked Then exitButton_Click(sender, e)
 		Exit Sub
 888:
+		If dr IsNot Nothing Then dr.Close()
 		MsgBox(Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name & "::" & Err.Description)
 	End Sub
 	Private Sub saveButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles saveButton.Click
@@ -474,7 +476,7 @@ Public Class folderExternalForm
 		Dim K As Integer
 		For Each dr In ds.Tables("tExternalSelection").Rows
 			ok = False
-			currentSel2 = dr("selection")
+			currentSel2 = dr("selection").ToString()
 			If Len(currentSel2) > 0 Then
 				subStr = Split(currentSel2, Chr(30))
 				currentSel2 = ""
