@@ -217,6 +217,7 @@ errorHandler:
                             ' files, so the summary cannot tell them apart.
                             suppressCount = suppressCount + 1
                         End If
+                        dr2.Close()
                     End If
                     ' extraCount does not change when an entry is skipped, so while it is 0 or a
                     ' multiple of 100 the label refreshes and DoEvents runs on every entry, not
@@ -236,6 +237,7 @@ errorHandler:
             MsgBox("No files Retrived. ")
         End If
         messageLabel.Text = ""
+        dr.Close()
         dr = Nothing
         da.SelectCommand.Dispose()
 
@@ -245,6 +247,7 @@ errorHandler:
         Exit Sub
 errorHandler:
 888:    MsgBox(Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name & "::" & Err.Description)
+        If Not dr Is Nothing Then dr.Close()
 
     End Sub
 
