@@ -39,7 +39,7 @@ Public Class freeWordsForm
             End If
 
         End If
-        If Len(callText.Text) > 0 Then
+        If Len(callText.Text) > 0 AndAlso freeWordsList.SelectedItems.Count > 0 Then
             Dim aa As String = UCase(callText.Text)
             ' This is a case-insensitive substring test, so "cat" counts as already present in
             ' "Catalog".
@@ -139,6 +139,7 @@ Public Class freeWordsForm
         da.SelectCommand.Parameters.AddWithValue("@userId", userId)
         dr = da.SelectCommand.ExecuteReader()
         If Not dr.HasRows Then
+            dr.Close()
             Exit Sub
         End If
         dr.Read()
@@ -148,17 +149,19 @@ Public Class freeWordsForm
             For ix As Integer = 0 To UBound(aa)
                 ' Words already in the list are skipped, so retrieving twice adds nothing new.
                 If freeWordsList.FindStringExact(aa(ix)) < 0 Then
-                    freeWordsList.Items.Add(aa(ix))
+                    freeWordsList.Items.Insert(0, aa(ix))
                     freeWords.Items.Add(aa(ix))
                     ad += 1
                 End If
             Next
         End If
+        dr.Close()
         dr = Nothing
         da.SelectCommand.Dispose()
         MsgBox("Number of additional saved search words retrieved=" & ad)
         Exit Sub
-888:    MsgBox(Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod().Name & "::" & Err.Description)
+888:    If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
+        MsgBox(Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod().Name & "::" & Err.Description)
     End Sub
 
     Private Sub quit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles quit.Click

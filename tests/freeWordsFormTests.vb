@@ -57,6 +57,11 @@ Public Class freeWordsFormTests
                 d.quit.PerformClick()
             End Sub))
             Assert.Equal("", f.freeKeyText.Text)
+            f.freeKeyText.Text = "lion"
+            Answers.Enqueue(MsgBoxResult.Yes)
+            Assert.True(use(f, Sub(d) d.exitButton.PerformClick()))
+            Assert.Equal("No item selected. Continue? ", Messages.Last())
+            Assert.Equal("lion", f.freeKeyText.Text)
         End Sub)
     End Sub
 
@@ -96,7 +101,7 @@ Public Class freeWordsFormTests
                 d.clearButton.PerformClick()
                 d.retrieveButton.PerformClick()
                 Assert.Equal("Number of additional saved search words retrieved=2", Messages.Last())
-                Assert.Equal("b,A", shown(d))
+                Assert.Equal("A,b", shown(d))
                 d.retrieveButton.PerformClick()
                 Assert.Equal("Number of additional saved search words retrieved=0", Messages.Last())
             End Sub)
