@@ -64,11 +64,13 @@ Public Class helpForm
             ' Any conversion or read error jumps to the handler, so no later rows are added.
             keywordList.Items.Add(New helpClass(dr!keyword, dr!pages))
         End While
+        dr.Close()
 
         Exit Sub
 errorHandler:
         ' The message shows the form, the method and the error, for example
         ' "helpForm:populateTree::...".
+        If Not dr Is Nothing Then dr.Close()
         MsgBox(Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name & "::" & Err.Description)
     End Sub
 
@@ -251,15 +253,15 @@ errorHandler:
         Dim doc As HtmlDocument = WebBrowser2.Document
         Dim body, choice As String
         Dim replacement As String
-        body = doc.Body.OuterHtml
+        body = doc.Body.InnerHtml
         choice = keywordList.SelectedItem.ToString
         ' The first letter is uppercased, but the match ignores case. Every occurrence is
         ' therefore rewritten in this casing: for "search", both "SEARCH" and "search" become a
         ' highlighted "Search".
         choice = UCase(Mid(choice, 1, 1)) & Mid(choice, 2)
         replacement = "<span style='background-color: rgb(255, 255, 0);'>" & choice & "</span>"
-        ' A start of 1 and a count of -1 replace every occurrence.
-        body = Replace(body, choice, replacement, 1, -1, vbTextCompare)
+        ' Every occurrence in the page text is replaced; text inside tags or character references is left.
+        body = Regex.Replace(body, "(?<!&#?\w*)" & Regex.Escape(choice) & "(?![^<>]*>)", replacement.Replace("$", "$$"), RegexOptions.IgnoreCase)
         doc.Body.InnerHtml = body
     End Sub
 
