@@ -257,6 +257,7 @@ errHandler:
       space = space & StrDup(48 - Len(space), ".")
     End If
     s = s & space & t & vbCrLf
+    mDataReader.Close()
     mDataReader = Nothing
     reportText.Text = s
     da.Dispose()
@@ -265,6 +266,7 @@ errHandler:
     Exit Sub
 errHandler:
 888:
+    If Not mDataReader Is Nothing Then mDataReader.Close()
     MsgBox(Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name & "::" & Err.Description)
   End Sub
 
@@ -331,6 +333,7 @@ errHandler:
     End While
     reportText.Text = "Date of Print: " & Now & vbCrLf & "Keyword | associated File Names: " & vbCrLf & s
     da.Dispose()
+    mDataReader.Close()
     mDataReader = Nothing
     da2.Dispose()
     messageLabel.Text = ""
@@ -338,6 +341,7 @@ errHandler:
     Exit Sub
 errHandler:
 888:
+    If Not mDataReader Is Nothing Then mDataReader.Close()
     MsgBox(Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name & "::" & Err.Description)
   End Sub
 
