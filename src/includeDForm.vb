@@ -219,6 +219,7 @@ Public Class includeDForm
             MsgBox("No Dirs Retrived. ")
         End If
 
+        dr.Close()
         dr = Nothing
         da.SelectCommand.Dispose()
 
@@ -340,6 +341,7 @@ Public Class includeDForm
         dr = da.SelectCommand.ExecuteReader
 
         Dim myId As Integer = getNextId(dr, 1)
+        dr.Close()
         Dim cmd As New OleDbCommand("Insert into tIncludeD (folderName, includeD, userId, folderId) values (?,?," & userId & "," & myId & ")", con)
 
         cmd.Parameters.AddWithValue("@folderName", newFolderText.Text)
@@ -408,7 +410,7 @@ Public Class includeDForm
             Dim includeD As String
             invalidNo = 0
 
-            includeD = dr("includeD")
+            includeD = dr("includeD").ToString
             If Len(includeD) > 0 Then
                 Dim includeDFolder() As String
                 includeDFolder = Split(includeD, ChrW(30))
@@ -433,11 +435,13 @@ Public Class includeDForm
                 totalInvalidNo = totalInvalidNo + invalidNo
             End If
         End While
+        dr.Close()
         MsgBox("Updated. Number of invalid directories removed= " & totalInvalidNo)
         dr = Nothing
         da.SelectCommand.Dispose()
         Exit Sub
 888:
+        If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
         MsgBox(Me.Name & ":" & System.Reflection.MethodBase.GetCurrentMethod.Name & "::" & Err.Description)
 
     End Sub
