@@ -77,6 +77,7 @@ Public Class mCandKeywordForm
         While myreader.Read()
             rejectWordList.Items.Add(myreader("rejectword"))
         End While
+        myreader.Close()
         myreader = Nothing
 
         da.SelectCommand.Dispose()
@@ -99,6 +100,7 @@ err_:
         While myreader.Read()
             candidateKeywordList.Items.Add(myreader("candkeyword"))
         End While
+        myreader.Close()
         myreader = Nothing
         da.SelectCommand.Dispose()
         da.Dispose()
@@ -415,6 +417,7 @@ err_:
         Else
             num = 0
         End If
+        myreader.Close()
         myreader = Nothing
         da.SelectCommand.Dispose()
 
@@ -502,6 +505,12 @@ err_:
 err_:
 888:
         MsgBox(Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name & "::" & Err.Description)
+        For i = 0 To Me.Controls.Count - 1
+            Me.Controls(i).Enabled = True
+        Next
+        unSuppressMenu()
+        messageLabel.Text = ""
+        abort = False
         lfc = Nothing
     End Sub
 
