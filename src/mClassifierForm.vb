@@ -227,7 +227,7 @@ errorHandler:
     Private Sub valueList_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles classifierList.MouseUp
         On Error GoTo errorHandler
         If classifierList.Items.Count < 2 Then Exit Sub
-        If source < 0 Then
+        If source < 1 Then
             Exit Sub
         End If
         destination = classifierList.SelectedIndex + 1
@@ -262,7 +262,6 @@ errorHandler:
             Exit Sub
         End If
         saveFromTemTable()
-        listchanged = False
         ' Saved changes to classifiers clear the current selection, as Label12 tells the user.
         currentSelection.Items.Clear()
         originalSizesLoaded = False
@@ -301,6 +300,7 @@ errorHandler:
             selected = reader.Item(0)
 
         End While
+        reader.Close()
         reader = Nothing
         daCheck.SelectCommand.Dispose()
         For i = 1 To temTables.Items.Count - 1
@@ -356,6 +356,10 @@ errorHandler:
                 c = Nothing
                 If table.getTableType = 2 Then
                     c = New OleDb.OleDbCommand("Alter table tIndex alter column index" & newIndex & " set default "",0,""", con)
+                    c.ExecuteNonQuery()
+                    c.Dispose()
+                    c = Nothing
+                    c = New OleDb.OleDbCommand("update tIndex set index" & newIndex & "= ',0,' ", con)
                     c.ExecuteNonQuery()
                     c.Dispose()
                     c = Nothing
@@ -459,6 +463,7 @@ errorHandler:
         currentSelection.Items.Clear()
         originalSizesLoaded = False
         modified = True
+        listchanged = False
         GC.Collect()
         GC.WaitForPendingFinalizers()
         Exit Sub
@@ -515,11 +520,11 @@ errorHandler:
         Dim i As Integer
         Dim fieldName, indexName, tableLabel As String
         For i = 0 To tobeDeleted.Count - 1
-            fieldName = tobeDeleted(i).getTableName
+            fieldName = tobeDeleted(0).getTableName
             ' Maps the table name to its tIndex column by replacing the first "table",
             ' case-insensitively. "table3" becomes "index3".
             indexName = Replace(fieldName, "table", "index", 1, 1, CompareMethod.Text)
-            tableLabel = tobeDeleted(i).getTableLabel
+            tableLabel = tobeDeleted(0).getTableLabel
 
             Dim c As OleDb.OleDbCommand = New OleDb.OleDbCommand("Delete from tableNames where tableName = ?", con)
             c.Parameters.AddWithValue("@tableName", fieldName)
@@ -532,6 +537,7 @@ errorHandler:
             c.ExecuteNonQuery()
             c.Dispose()
             changeLog = changeLog & "Classifier:" & tableLabel & " removed." & vbCrLf
+            tobeDeleted.RemoveAt(0)
         Next
         If Len(changeLog) > 0 Then logEvent(changeLog, 0)
         tobeDeleted.Clear()
@@ -539,7 +545,7 @@ errorHandler:
         Exit Sub
 errorHandler:
         Dim errorMessage As String = "Classfiers may be locked by Microsoft/OS. Try Logout and logBack in. Sorry."
-        MsgBox(Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod().Name & "::" & Err.Description & vbCrLf & errorMessage)
+        Err.Raise(Err.Number, Err.Source, Err.Description)
     End Sub
 
     Private Sub expandTables() Handles expandButton.Click

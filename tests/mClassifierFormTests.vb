@@ -100,6 +100,10 @@ Public Class mClassifierFormTests
                   f.saveButton.PerformClick()
                   Assert.Equal("Colours|0|Category|1", Db("select tableLabel, tableOrder from tableNames order by tableOrder").Replace(vbLf, "|"))
                   Assert.Equal("Colours", tables(1).getTableLabel())
+                  Dim listed As String = String.Join(",", f.classifierList.Items.Cast(Of Object))
+                  f.classifierList.ClearSelected()
+                  drag(f.classifierList, -1, 1)
+                  Assert.Equal(listed, String.Join(",", f.classifierList.Items.Cast(Of Object)))
               End Sub)
     End Sub
 
@@ -130,6 +134,9 @@ Public Class mClassifierFormTests
                   Assert.Equal("1", Db("select count(*) from tableNames"))
                   Assert.Equal("0|0,1", Db("select index2 from tIndex") & "|" & Db("select group_concat(indexId) from table2"))
                   Assert.Equal(2, tables.Count)
+                  add(f, "Size", 2)
+                  f.saveButton.PerformClick()
+                  Assert.Equal(",0,", Db("select index2 from tIndex"))
               End Sub)
     End Sub
 
@@ -174,10 +181,10 @@ Public Class mClassifierFormTests
               End Sub)
     End Sub
 
-    ''' <summary>Presses the mouse on item from and releases it on item onto, as a drag in the list does.</summary>
+    ''' <summary>Presses the mouse on item from (below the items for -1) and releases it on item onto, as a drag in the list does.</summary>
     Friend Shared Sub drag(ByVal list As ListBox, ByVal from As Integer, ByVal onto As Integer)
         For Each m In {New With {.name = "OnMouseDown", .item = from}, New With {.name = "OnMouseUp", .item = onto}}
-            Dim r As Drawing.Rectangle = list.GetItemRectangle(m.item)
+            Dim r As Drawing.Rectangle = If(m.item < 0, New Drawing.Rectangle(0, list.ClientSize.Height - 10, 10, 10), list.GetItemRectangle(m.item))
             If m.name = "OnMouseUp" Then list.SelectedIndex = onto
             GetType(Control).GetMethod(m.name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(list, {New MouseEventArgs(MouseButtons.Left, 1, r.X + 5, r.Y + r.Height \ 2, 0)})
         Next
