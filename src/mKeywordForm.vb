@@ -226,6 +226,7 @@ Public Class mKeywordForm
             numOfItems = reader.Item(0)
         End While
 
+        reader.Close()
         reader = Nothing
         adapter.SelectCommand.Dispose()
 
@@ -298,6 +299,8 @@ Public Class mKeywordForm
         Exit Sub
 888:
         MsgBox(Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name & "::" & Err.Description)
+        If reader IsNot Nothing Then reader.Close()
+        adapter.Dispose()
     End Sub
 
     Private Sub reIndexButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -485,6 +488,7 @@ Public Class mKeywordForm
             candidateKeywordList.Items.Add(reader("candkeyword"))
         End While
         MsgBox("Number of Candidate Keywords loaded: " & numCandKeywords)
+        reader.Close()
         reader = Nothing
         adapter.SelectCommand.Dispose()
         adapter.Dispose()
