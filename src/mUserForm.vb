@@ -38,6 +38,7 @@ Public Class mUserForm
 
 
         End While
+        rec.Close()
 
         loginIDCombo.SelectedIndex = 0
         deleteCombo.SelectedIndex = 0
@@ -71,6 +72,7 @@ err1:
             rec.Read()
         Else
             MsgBox("User Not found")
+            rec.Close()
             Exit Sub
         End If
         mode = 0
@@ -90,6 +92,7 @@ err1:
             UserTypeCombo.Enabled = True
         End If
         suppressCombo.SelectedIndex = rec("suppress")
+        rec.Close()
         Panel1.Enabled = True
         Panel2.Enabled = False
         rec = Nothing
@@ -123,8 +126,11 @@ err1:
         rec = cmd.SelectCommand.ExecuteReader
         If rec.HasRows Then
             MsgBox("Login ID already used. Please make up a new one")
+            rec.Close()
+            cmd.Dispose()
             Exit Sub
         End If
+        rec.Close()
         rec = Nothing
         loginIDLabel.Text = newId.Text
         userIdLabel.Text = ""
@@ -170,6 +176,7 @@ err1:
         rec = cmd.SelectCommand.ExecuteReader
         If Not rec.HasRows Then
             MsgBox("LoginID:" & loginId & " not  found.")
+            rec.Close()
             Exit Sub
         End If
         rec.Read()
@@ -177,6 +184,7 @@ err1:
         Dim uId As Integer
 
         uId = rec("userId")
+        rec.Close()
         Dim resp As Integer
         resp = MsgBox("Are you sure to delete LoginID:" & loginId & "? ", MsgBoxStyle.YesNo)
         If resp = DialogResult.No Then
@@ -268,6 +276,7 @@ err1:
             rec = cmd.SelectCommand.ExecuteReader
             Dim nextId As Integer
             nextId = getNextId(rec, 1)
+            rec.Close()
             rec = Nothing
             cmd.SelectCommand.Dispose()
 
@@ -290,6 +299,7 @@ err1:
             rec = cmd.SelectCommand.ExecuteReader
             rec.Read()
             s = rec("colors")
+            rec.Close()
             cmd2 = New OleDb.OleDbCommand("insert into tProfile (userId, colors) values (" & _
                                                nextId & ", ?)", con)
             cmd2.Parameters.AddWithValue("@colors", s)
@@ -301,6 +311,7 @@ err1:
             rec = cmd.SelectCommand.ExecuteReader
             Dim folderId As Integer
             folderId = getNextId(rec, 1)
+            rec.Close()
             rec = Nothing
             cmd.SelectCommand.Dispose()
             cmd2 = New OleDb.OleDbCommand("insert into tSelection (userId, selection, folderName, folderId) values (" & _
@@ -310,6 +321,7 @@ err1:
             cmd.SelectCommand = New OleDb.OleDbCommand("select folderId from tExcludeD order by folderId ", con)
             rec = cmd.SelectCommand.ExecuteReader
             folderId = getNextId(rec, 1)
+            rec.Close()
             rec = Nothing
             cmd.SelectCommand.Dispose()
             cmd2 = New OleDb.OleDbCommand("insert into tExcludeD (userId, folderName, folderId) values (" & _
@@ -320,6 +332,7 @@ err1:
             cmd.SelectCommand = New OleDb.OleDbCommand("select folderId from tIncludeD order by folderId ", con)
             rec = cmd.SelectCommand.ExecuteReader
             folderId = getNextId(rec, 1)
+            rec.Close()
             rec = Nothing
             cmd.SelectCommand.Dispose()
             cmd2 = New OleDb.OleDbCommand("insert into tIncludeD (userId, folderName, folderId) values (" & _
@@ -331,6 +344,7 @@ err1:
             cmd.SelectCommand = New OleDb.OleDbCommand("select folderId from tExternalSelection order by folderId ", con)
             rec = cmd.SelectCommand.ExecuteReader
             folderId = getNextId(rec, 1)
+            rec.Close()
             rec = Nothing
             cmd.SelectCommand.Dispose()
             cmd2 = New OleDb.OleDbCommand("insert into tExternalSelection (userId, selection, folderName, folderId) values (" & _
