@@ -320,7 +320,7 @@ err1:
                         cu = cu & " and "
                     End If
                     ' Example: a range of 2.5 to 10 gives "( val(f) >= 2.5 and val(f) <=10)".
-                    cu = cu & " ( val(" & fieldIndexId & ") >= " & relevantCRanges(i, 0) & " and val(" & fieldIndexId & ") <=" & relevantCRanges(i, 1) & ")"
+                    cu = cu & " ( val(" & fieldIndexId & ") >= " & relevantCRanges(i, 0).ToString(System.Globalization.CultureInfo.InvariantCulture) & " and val(" & fieldIndexId & ") <=" & relevantCRanges(i, 1).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                 End If
             End If
         Next
@@ -397,6 +397,7 @@ nextRec:
             End If
         Loop
 666:
+        dr.Close()
         dr = Nothing
         da.Dispose()
         fixButtons(1)
@@ -405,6 +406,10 @@ nextRec:
 err1:
         ' Buttons must be re-enabled on error too, or the form stays locked with only Cancel
         ' usable.
+        If dr IsNot Nothing Then
+            dr.Close()
+            dr = Nothing
+        End If
         fixButtons(1)
         MsgBox(Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name & "::" & Err.Description)
 
