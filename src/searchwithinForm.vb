@@ -145,10 +145,13 @@ Partial Public Class SearchwithinForm
             folderCombo.Items.Add(freader("folderName"))
         End While
         folderCombo.SelectedIndex = 0
+        freader.Close()
         freader = Nothing
         fadapter.Dispose()
         Exit Sub
-888:    MsgBox(Me.Name + ":" + System.Reflection.MethodInfo.GetCurrentMethod.Name + "::" + Err.Description)
+888:    If freader IsNot Nothing AndAlso Not freader.IsClosed Then freader.Close()
+        fadapter.Dispose()
+        MsgBox(Me.Name + ":" + System.Reflection.MethodInfo.GetCurrentMethod.Name + "::" + Err.Description)
     End Sub
 
     Public Sub updateCurrentSelection()
