@@ -24,6 +24,7 @@ Public Class seeExternalForm
     Private updateIxnonorObject As ClassUpdateIxnonor
     Private callPoint As Integer
     Private selectedFiles As New List(Of String)
+    Private printLine As Integer
     ''' <summary>
     ''' Shared loop counter used by several handlers. fixButtons declares its own local i, so it
     ''' does not disturb a loop that calls it.
@@ -170,13 +171,17 @@ Public Class seeExternalForm
 
     Private Sub printText(ByVal sender As Object, ByVal av As System.Drawing.Printing.PrintPageEventArgs)
         ' virtualText is a hidden control used only as a buffer for the printed text.
+        Dim printFont As New Font("Times New Roman", 11, FontStyle.Regular)
+        Dim linesPerPage As Integer = Math.Max(1, CInt(Math.Floor(av.MarginBounds.Height / printFont.GetHeight(av.Graphics))))
+        Dim lastLine As Integer = Math.Min(printLine + linesPerPage, currentFiles.Items.Count) - 1
         virtualText.Text = ""
-        For i = 0 To currentFiles.Items.Count - 1
+        For i = printLine To lastLine
             virtualText.Text = virtualText.Text + currentFiles.Items(i).ToString + vbCrLf
         Next i
-        av.Graphics.DrawString(virtualText.Text, New Font("Times New Roman", 11, FontStyle.Regular), Brushes.Black, 10, 10)
-        ' Everything is drawn as one block on a single page.
-        av.HasMorePages = False
+        av.Graphics.DrawString(virtualText.Text, printFont, Brushes.Black, 10, 10)
+        ' Each page is drawn as one block, and the remaining names go on the following pages.
+        printLine = lastLine + 1
+        av.HasMorePages = printLine < currentFiles.Items.Count
     End Sub
 
     Private Sub copyButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles copyButton.Click
@@ -185,8 +190,11 @@ Public Class seeExternalForm
             MsgBox("No file Names Selected.")
             Exit Sub
         End If
-        ' selectedFiles is rebuilt only in currentFiles_MouseUp, so it holds the last selection
-        ' made with the mouse.
+        ' selectedFiles is rebuilt here from the current selection.
+        selectedFiles.Clear()
+        For i = 0 To currentFiles.SelectedItems.Count - 1
+            selectedFiles.Add(currentFiles.SelectedItems(i).ToString)
+        Next i
         copyFileForm.setSource(selectedFiles, 1)
         copyFileForm.ShowDialog()
         copyFileForm.Close()
@@ -222,6 +230,7 @@ Public Class seeExternalForm
             dialog.UseEXDialog = True
             If dialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 process.PrinterSettings = dialog.PrinterSettings
+                printLine = 0
                 process.Print()
             Else
                 Exit Sub
@@ -358,6 +367,7 @@ Public Class seeExternalForm
                 Dim xmlFile As System.Xml.XmlReader = System.Xml.XmlReader.Create(fileName, New System.Xml.XmlReaderSettings())
                 Dim ds As New DataSet()
                 ds.ReadXml(xmlFile)
+                xmlFile.Close()
                 ' Only the first table of the DataSet is bound.
                 DataGridView1.DataSource = ds.Tables(0)
                 ds.Dispose()

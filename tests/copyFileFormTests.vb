@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' copyFileForm, opened by seeExternalForm's Copy button for the files selected with the mouse.
+''' copyFileForm, opened by seeExternalForm's Copy button for the selected files.
 ''' </summary>
 Public Class copyFileFormTests
 
@@ -69,6 +69,8 @@ Public Class copyFileFormTests
             f.currentFiles.ClearSelected()
             f.copyButton.PerformClick()
             Assert.Equal("No file Names Selected.", Messages.Last())
+            f.currentFiles.SelectedIndex = 2
+            use(f, Sub(d) Assert.Equal({path("ext/c.txt")}, d.sourceFileList.Items.Cast(Of String)))
         End Sub)
     End Sub
 

@@ -160,6 +160,11 @@ Public Class seeExternalFormTests
             Assert.DoesNotContain(Messages, Function(m) m.Contains("Printing does not work"))
             Assert.Equal(before + 1, printJobs())
             Assert.Equal(path("a.txt") & vbCrLf, f.virtualText.Text)
+            f.currentFiles.Items.AddRange(Enumerable.Range(1, 150).Select(Function(i) path(i & ".txt")).ToArray())
+            OnDialog("") = Sub(d) d.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+            f.printButton.PerformClick()
+            Assert.EndsWith(vbCrLf & path("150.txt") & vbCrLf, f.virtualText.Text)
+            Assert.DoesNotContain(path("a.txt"), f.virtualText.Text)
         End Sub)
     End Sub
 
