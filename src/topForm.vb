@@ -48,9 +48,17 @@ Public Class topForm
     End Sub
     '*****************************
     Private Sub HomeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HomeToolStripMenuItem.Click
-        ' Home does not go through goSelected, so no checkCloseOK runs and currentButton,
-        ' previousForm and previousButton are left as they were.
+        ' Home does not go through goSelected, so it runs the editing screens' checkCloseOK itself,
+        ' and currentButton, previousForm and previousButton are left as they were.
         If currentForm.Name Is Nothing = False Then
+            If (currentForm.Name = mKeywordForm.Name AndAlso mKeywordForm.checkCloseOK() = False) _
+                OrElse (currentForm.Name = mCandKeywordForm.Name AndAlso mCandKeywordForm.checkCloseOK() = False) _
+                OrElse (currentForm.Name = mClassifierForm.Name AndAlso mClassifierForm.checkCloseOK() = False) _
+                OrElse (currentForm.Name = mClassifierVForm.Name AndAlso mClassifierVForm.checkCloseOK() = False) _
+                OrElse (currentForm.Name = editClassifyDocForm.Name AndAlso editClassifyDocForm.checkCloseOK() = False) _
+                OrElse (currentForm.Name = editAbstractForm.Name AndAlso editAbstractForm.checkCloseOK() = False) Then
+                Return
+            End If
             ' The shared connection is closed before the current screen is closed.
             con.Close()
             currentForm.Close() 'close previous form
@@ -69,7 +77,7 @@ Public Class topForm
         If previousForm.Name = seeCurrentForm.Name Then
             ' This acts only when the previous screen was seeCurrentForm; otherwise it does
             ' nothing.
-            goSelected(seeCurrentForm, ViewCurrentOrRetriveSelectionToolStripMenuItem)
+            goSelected(seeCurrentForm, ViewIXNONORSelectionToolStripMenuItem)
         End If
     End Sub
 

@@ -36,6 +36,14 @@ Public Class TopFormTests
                   StartProgram()
                   Login("IXNONOR", "ixnonor")
                   Dim t As topForm = Forms.topForm
+                  t.editKeywordsToolStripMenuItem.PerformClick()
+                  Forms.mKeywordForm.newKeyword.Text = "alpha"
+                  Forms.mKeywordForm.addButton.PerformClick()
+                  Answers.Enqueue(MsgBoxResult.No)
+                  t.HomeToolStripMenuItem.PerformClick()
+                  Assert.Equal("Changes in Keywords not yet saved. Proceed to exit? ", Messages.Last())
+                  Assert.Equal("mKeywordForm", t.currentForm.Name)
+                  Answers.Enqueue(MsgBoxResult.Yes)
                   t.SearchByCToolStripMenuItem.PerformClick()
                   Dim screen As Form = t.currentForm
                   t.HomeToolStripMenuItem.PerformClick()
