@@ -92,6 +92,7 @@ Public Class viewAbstractForm
         End If
 
         'turn off pointers
+        dr.Close()
         dr = Nothing
         da.SelectCommand.Dispose()
 
@@ -99,6 +100,7 @@ Public Class viewAbstractForm
 ' Any error above lands here, shows the form and method name, and skips the remaining steps.
 ErrorHandler:
 888:
+        If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
         MsgBox(Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name & "::" & Err.Description)
     End Sub
 
