@@ -117,6 +117,7 @@ Public Class ClassSearch
             getMaxDocId = 0
         End If
 
+        dr.Close()
         dr = Nothing
         da.Dispose()
 

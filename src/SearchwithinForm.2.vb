@@ -260,6 +260,7 @@ Partial Public Class SearchwithinForm
                     target = target & " " & reader("abstract")
                 End If
             End If
+            reader.Close()
             Dim wordFiles() As String
             wordFiles = Split(freeKeyText.Text, " ")
             ' Index 0 needs every word in target (AND). Any other index accepts a single match

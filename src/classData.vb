@@ -244,6 +244,7 @@ Public Class ClassData
                 suppress = drReader("suppress")
                 fileType = drReader("fileType")
             End If
+            drReader.Close()
             drReader = Nothing
             cmdaAdapter.Dispose()
             Exit Sub

@@ -137,6 +137,7 @@ Public Class editNamesForm
 
             Dim thisWatchTime As Double = dr("watchTime")
             Dim iWork As Integer = dr("logFlag")
+            dr.Close()
             ' logFlag=1 marks the update as locked. Answering No takes the lock anyway and
             ' continues.
             If iWork = 1 Then
@@ -196,6 +197,7 @@ Public Class editNamesForm
                 maxKeyword = dr1("Keyword")
             End If
         End While
+        dr1.Close()
         dr1 = Nothing
         adp.SelectCommand.Dispose()
 
@@ -388,6 +390,7 @@ Public Class editNamesForm
 
                 dr1.Read()
                 dirString = dr1("working")
+                dr1.Close()
                 dr1 = Nothing
                 adp.SelectCommand.Dispose()
             End If
@@ -466,6 +469,7 @@ Public Class editNamesForm
                     removeIdUpdate(activeId)
 
                 End While
+                dr1.Close()
                 dr1 = Nothing
                 adp.SelectCommand.Dispose()
 

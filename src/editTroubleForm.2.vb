@@ -331,6 +331,7 @@ Partial Public Class editTroubleForm
         ' the next one.
         abort = False
         messageLabel.Text = "" 'blank out the message
+        daReader.Close()
         daReader = Nothing
         daComms.Dispose()
         fixButtons4(1)

@@ -410,6 +410,7 @@ Public Class folderExternalForm
 		cmd.ExecuteNonQuery()
 		' Set before updatelist so the new name is selected after the reload.
 		externalFolderName = newFolderText.Text
+		dr.Close()
 		dr = Nothing
 		cmd.Dispose()
 		da.SelectCommand.Dispose()

@@ -399,6 +399,7 @@ errorHandler:
         cmd.Parameters.AddWithValue("@foldername", newFolderText.Text)
         cmd.Parameters.AddWithValue("@selection", currentSelection2)
         cmd.ExecuteNonQuery()
+        dr.Close()
         dr = Nothing
         cmd.Dispose()
         da.SelectCommand.Dispose()

@@ -75,7 +75,7 @@ err_Renamed:
             databaseCombo.Items.Add(New ClassData.databaseClass(CType(readerx.Item("databaseName"), String), CType(readerx.Item("subdirectoryName"), String), CType(readerx.Item("databaseId"), Integer), CType(readerx.Item("defaultPW"), String)))
             database2Combo.Items.Add(New ClassData.databaseClass(CType(readerx.Item("databaseName"), String), CType(readerx.Item("subdirectoryName"), String), CType(readerx.Item("databaseId"), Integer), CType(readerx.Item("defaultPW"), String)))
         End While
-        ' The reader is not closed here, only released.
+        readerx.Close()
         readerx = Nothing
         databaseCombo.SelectedIndex = 0
         database2Combo.SelectedIndex = 0
@@ -237,6 +237,7 @@ err_Renamed:
                 Application.DoEvents()
             End If
         End While
+        readerx.Close()
         readerx = Nothing
         msgtext = "No error detected."
         If deleteList.Items.Count > 0 Then
@@ -368,6 +369,7 @@ err_Renamed:
         loadDatabases()
         MsgBox("New Database added.")
         newDatabaseText.Text = ""
+        readerx.Close()
         readerx = Nothing
         selectCmd.Dispose()
         Exit Sub

@@ -68,6 +68,7 @@ Partial Public Class houseKeep2Form
             list = list & vbCrLf
         End While
         reportText.Text = list
+        dr.Close()
         dr = Nothing
         da.Dispose()
         Exit Sub
@@ -221,6 +222,7 @@ err:
                 report = report & dr("abstract") & vbCrLf
 
             End If
+            dr.Close()
             dr = Nothing
 
         Next i
@@ -282,6 +284,7 @@ err:
                     End If
                 Next j
             End If
+            dr.Close()
             dr = Nothing
             da.SelectCommand.Dispose()
         Next
@@ -533,6 +536,7 @@ err:
                         com.ExecuteNonQuery()
                     End If
                 End If
+                dr.Close()
             Else
                 ' New ids are taken above 3000, with 3001 as the start value. The query is rerun
                 ' for each new entry, so it also sees ids inserted earlier in this loop.
@@ -540,6 +544,7 @@ err:
                     "extensionId > 3000 order by extensionId ", con)
                 dr = da.SelectCommand.ExecuteReader
                 id = getNextId(dr, 3001)
+                dr.Close()
                 dr = Nothing
                 da.SelectCommand.Dispose()
                 ' Only the extension text comes from the user and goes in as a parameter. The file
@@ -583,6 +588,7 @@ err:
             extensions.Items.Add(New ClassData.fileExtension(dr("extension"), dr("fileType"), dr("define"), dr("extensionId")))
         End While
         loadExtList()
+        dr.Close()
         dr = Nothing
         da.Dispose()
     End Sub

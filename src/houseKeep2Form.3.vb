@@ -45,6 +45,7 @@ err1:
       ' an error and goes to the handler.
       tboxes.Item(j).BackColor = Color.FromArgb(Val(v(j)))
     Next
+    pd.Close()
     pd = Nothing
     da.Dispose()
     Exit Sub
@@ -82,6 +83,7 @@ Err1:
     ' Only the first four fields are replaced and any later ones are kept. The stored params need
     ' at least four fields, or the error handler is reached.
     Dim myParams() As String = Split(prCheck.Item("params"), ",")
+    prCheck.Close()
     myParams(0) = displayCombo.SelectedIndex
     myParams(1) = fileNameCombo.SelectedIndex
     myParams(2) = maxCombo.Text   ' count
@@ -127,6 +129,7 @@ Err1:
     Dim updProfile As New OleDbCommand("update tParams set databaseparams=?, virtualIxnonorDir=? where id = 1", con)
     ' Only the first two fields are replaced and the rest are kept as stored.
     Dim myParams() As String = Split(prCheck.Item("databaseparams"), ",")
+    prCheck.Close()
     myParams(0) = myComputerCombo.SelectedIndex
     myParams(1) = explorerCombo.SelectedIndex
     Dim myString As String, lastVal As Integer
@@ -282,6 +285,7 @@ Err1:
 
             End If
           End While
+          dr.Close()
           Dim percentage As Single
           ' For example, 950 found and 50 missing give 95, which is accepted. With no rows this is
           ' 0/0, giving NaN, which fails the test below, so the change is refused.

@@ -195,6 +195,7 @@ L0:
                 updateDatabase.Dispose()
 
                 topForm.Text = "Ixnonor: " & currentDatabaseName
+                dr.Close()
                 dr = Nothing
 
                 extensions = New ListBox
@@ -207,6 +208,7 @@ L0:
                 Next
                 Dim defaultIxnonorDir As String = ""
                 da.SelectCommand = New OleDbCommand("select * from tParams where id=1 ", con)
+                dr.Close()
                 dr = da.SelectCommand.ExecuteReader()
                 If dr.HasRows Then
                     dr.Read()
@@ -220,6 +222,7 @@ L0:
                     GoTo L1
 
                 End If
+                dr.Close()
                 dr = Nothing
                 If defaultIxnonorDir <> "Default" Then
                     ixnonorFilesDir = defaultIxnonorDir
@@ -290,6 +293,7 @@ L1:
         abstractIF = Val(colors(1))
         maxRecord = CType(Val(colors(2)), Int32)
         maxRecord2 = Val(colors(3))
+        dr.Close()
         dr = Nothing
         Exit Sub
 L0:
@@ -326,10 +330,12 @@ L0:
         dr = da.SelectCommand.ExecuteReader()
         If dr Is Nothing OrElse Not dr.HasRows Then
             MsgBox("Invalid login Id")
+            dr.Close()
 
         Else
             dr.Read()
             MsgBox(dr.Item("hint"))
+            dr.Close()
             dr = Nothing
             con.Close()
         End If

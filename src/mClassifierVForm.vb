@@ -417,6 +417,7 @@ ErrorHandler:
                 temcount = temcount + 1
                 newId = oledbDr(0)
             Loop
+            oledbDr.Close()
             Dim index As Integer
             Dim temId As Integer
             For index = 0 To UBound(temIndices)

@@ -674,6 +674,7 @@ Module Module1
                     daIndex.Update(dsTemp, "tIndex")
                     dsTemp.Dispose()
                     daIndex.SelectCommand.Dispose()
+                    drIndex1.Close()
                     drIndex1 = Nothing
                     daIndex1.Dispose()
                     If currentSub Then
@@ -837,6 +838,7 @@ Module Module1
                             row("fileName") = fnames(UBound(fnames))
                             daIndex.Update(dsIndex, "tIndex")
                         End If
+                        drGetName.Close()
                     End If
                     drGetName1 = Nothing
                     drGetName = Nothing
@@ -886,6 +888,7 @@ Module Module1
                                 row("fileName") = fnames(UBound(fnames))
                                 daIndex.Update(dsIndex, "tIndex")
                             End If
+                            drGetName.Close()
                         End If
                         dsIndex.Dispose()
                         drGetName1 = Nothing
@@ -1035,6 +1038,7 @@ Module Module1
             overflowString = overflowString & Mid(readeroverflow("overflow"), 2)
         Loop
 
+        readeroverflow.Close()
         readeroverflow = Nothing
         daOverflow.Dispose()
         Return overflowString
@@ -1341,6 +1345,7 @@ Module Module1
         Dim drDb As OleDbDataReader = daDb.SelectCommand.ExecuteReader()
         drDb.Read()
         Dim watchTime As Double = drDb("watchTime")
+        drDb.Close()
         drDb = Nothing
         transformWatchString(W, watchTime)
         If W.Items.Count > 0 Then
@@ -1530,6 +1535,7 @@ Module Module1
                 ibits.Set(xid, True)
             Next
         Loop
+        drKeys1.Close()
         drKeys1 = Nothing
         daKeys1.SelectCommand.Dispose()
         'check the overflows too
@@ -1561,6 +1567,7 @@ Module Module1
             daTemp.SelectCommand.Dispose()
             dsTemp.Dispose()
         Loop
+        drKeys1.Close()
         drKeys1 = Nothing
         drTemp = Nothing
         daKeys1.Dispose()

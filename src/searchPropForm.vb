@@ -90,6 +90,7 @@ Public Class searchPropForm
                 candFiles.Items.Add(New ClassData.fileClassFileName(dr))
                 countI = countI + 1
             End If
+            dr.Close()
             dr = Nothing
             da.SelectCommand.Dispose()
         Next
@@ -174,6 +175,7 @@ nextRec:
                 Application.DoEvents()
             End If
         Loop
+        dr.Close()
         dr = Nothing
         da.SelectCommand.Dispose()
 
