@@ -1,6 +1,6 @@
 ''' <summary>
-''' aboutForm through Help > About Ixnonor (T6): the licence shown (AB1), Register's refusals (AB2),
-''' the enquiry page (AB3) and Exit (AB4). Register opens the vendor page only for the system's own
+''' aboutForm through Help > About Ixnonor: the licence shown, Register's refusals, the enquiry page
+''' and Exit. Register opens the vendor page only for the system's own
 ''' key, which the evaluation copy refuses first.
 ''' </summary>
 Public Class AboutFormTests

@@ -1,5 +1,5 @@
 ''' <summary>
-''' enterLicenseForm through Help > Update License (T7). The key scheme is not in the sources, so
+''' enterLicenseForm through Help > Update License. The key scheme is not in the sources, so
 ''' the check accepts no key and Ixnonor stays the evaluation copy.
 ''' </summary>
 Public Class EnterLicenseFormTests

@@ -1,8 +1,8 @@
 Imports System.Reflection
 
 ''' <summary>
-''' helpForm's jobs HF1-HF3 through Help > Help on this Screen (T8) and Help > User Manual (T9);
-''' every test closes it with its Exit button (HF4). Under Mono the WebBrowser shows nothing, so the
+''' helpForm through Help > Help on this Screen and Help > User Manual; every test closes it with
+''' its Exit button. Under Mono the WebBrowser shows nothing, so the
 ''' tests check the page the form is asked to show: its file beside the program and its title.
 ''' </summary>
 Public Class HelpFormTests

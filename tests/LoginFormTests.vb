@@ -1,5 +1,5 @@
 ''' <summary>
-''' loginForm's jobs L1-L7. The plain start and login are StartTests. The paths that end in End run
+''' loginForm's jobs. The plain start and login are StartTests. The paths that end in End run
 ''' in a child process (RunEnding): declining to activate a refused stored licence, and Exit (at
 ''' once without pending moves, or when the user goes on). A failing start also ends in End.
 ''' </summary>
@@ -216,7 +216,7 @@ Public Class LoginFormTests
         Assert.StartsWith("There have been some file movements", ending.Trim().Split(ChrW(10)).Last())
     End Sub
 
-    ''' <summary>Issue 18: files created while a folder is renamed are all recorded, one event at a time.</summary>
+    ''' <summary>Files created while a folder is renamed are all recorded, one event at a time.</summary>
     <Fact>
     Public Sub RecordedFolderRenameIsAppliedByTheNextUpdate()
         RunUI(Sub()
@@ -235,7 +235,7 @@ Public Class LoginFormTests
               End Sub)
     End Sub
 
-    ''' <summary>Issue 18: logged in to a database with its own folder, the default folder is watched too.</summary>
+    ''' <summary>Logged in to a database with its own folder, the default folder is watched too.</summary>
     <Fact>
     Public Sub DefaultFolderIsWatchedFromADatabaseWithItsOwnFolder()
         RunUI(Sub()
@@ -258,7 +258,7 @@ Public Class LoginFormTests
               End Sub)
     End Sub
 
-    ''' <summary>Issue 21: Mono reports a move as created (new path) then deleted (old path).</summary>
+    ''' <summary>Mono reports a move as created (new path) then deleted (old path).</summary>
     <Fact>
     Public Sub MovedFileKeepsItsIdAndAbstract()
         RunUI(Sub()

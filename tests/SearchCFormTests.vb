@@ -63,7 +63,7 @@ Public Class SearchCFormTests
               End Sub)
     End Sub
 
-    ''' <summary>expandListForm (issue 8): the "+" of a multiple classifier edits its selection.</summary>
+    ''' <summary>expandListForm: the "+" of a multiple classifier edits its selection.</summary>
     <Fact>
     Public Sub ExpandListCopiesAChangedSelectionBack()
         RunUI(Sub()

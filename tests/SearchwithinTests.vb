@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' Nested search (SearchwithinForm, jobs W1-W12): each filter removes the right files from the
+''' Nested search (SearchwithinForm): each filter removes the right files from the
 ''' current selection made by General Search.
 ''' </summary>
 Public Class SearchwithinTests
@@ -165,7 +165,7 @@ Public Class SearchwithinTests
               End Sub)
     End Sub
 
-    ''' <summary>Issue 11: with real time ticked the size filter reads the size on disk.</summary>
+    ''' <summary>With real time ticked the size filter reads the size on disk.</summary>
     <Fact>
     Public Sub RealTimeSizeFilterReadsTheFileOnDisk()
         RunUI(Sub()

@@ -1,6 +1,6 @@
 ''' <summary>
-''' topForm's jobs T2-T5 and T10 (T1 is StartTests.StartShowsLoginAsEvaluationCopy, T6 AboutFormTests,
-''' T7 EnterLicenseFormTests, T8/T9 HelpFormTests). Quit ends the program (End), so it runs in a child
+''' topForm's jobs (the start is StartTests.StartShowsLoginAsEvaluationCopy; About, Update License
+''' and Help are AboutFormTests, EnterLicenseFormTests and HelpFormTests). Quit ends the program (End), so it runs in a child
 ''' process once the moves are applied; StartTests.QuitEndsTheProgram quits with none.
 ''' </summary>
 Public Class TopFormTests

@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-''' <summary>Index > Classification (editClassifyDocForm), issue 7.</summary>
+''' <summary>Index > Classification (editClassifyDocForm).</summary>
 Public Class editClassifyDocFormTests
 
     ''' <summary>

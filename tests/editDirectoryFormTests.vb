@@ -1,4 +1,4 @@
-''' <summary>Maintain > Specify Directories (editDirectoryForm): jobs D1-D4.</summary>
+''' <summary>Maintain > Specify Directories (editDirectoryForm).</summary>
 Public Class editDirectoryFormTests
 
     Private Sub openDirectories()

@@ -1,4 +1,4 @@
-''' <summary>Maintain > Trouble Shoot (editTroubleForm, jobs TS1-TS9).</summary>
+''' <summary>Maintain > Trouble Shoot (editTroubleForm).</summary>
 Public Class editTroubleFormTests
 
     ''' <summary>Indexes the files, deletes the ones named in gone, opens Trouble Shoot.</summary>
@@ -77,7 +77,7 @@ Public Class editTroubleFormTests
               End Sub)
     End Sub
 
-    ''' <summary>Issue 18: exactly the selected rows go, also when they are not side by side.</summary>
+    ''' <summary>Exactly the selected rows go, also when they are not side by side.</summary>
     <Fact>
     Public Sub DeleteInvalidsNeedsPasswordAndRemovesRows()
         RunUI(Sub()
@@ -230,7 +230,7 @@ Public Class editTroubleFormTests
         button.PerformClick()
     End Sub
 
-    ''' <summary>Issue 11: the appended abstract is joined with CR LF, a line break the abstract screens show.</summary>
+    ''' <summary>The appended abstract is joined with CR LF, a line break the abstract screens show.</summary>
     <Fact>
     Public Sub CopyAppendsAbstractWithLineBreakAndCopiesClassifiers()
         RunUI(Sub()

@@ -1,4 +1,4 @@
-''' <summary>Maintain > House Keeping 1 (houseKeep1Form): jobs H1-H9.</summary>
+''' <summary>Maintain > House Keeping 1 (houseKeep1Form).</summary>
 Public Class houseKeep1FormTests
 
     Private Sub openHouseKeep1()

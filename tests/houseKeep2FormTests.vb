@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-''' <summary>Maintain > House Keeping 2 (houseKeep2Form): jobs HK1-HK9.</summary>
+''' <summary>Maintain > House Keeping 2 (houseKeep2Form).</summary>
 Public Class houseKeep2FormTests
 
     ''' <summary>a.txt (docId 1) and the missing b.txt (docId 2, suppressed, abstract and class updated);
@@ -263,7 +263,7 @@ Public Class houseKeep2FormTests
                       Assert.Equal("1,1|Default", Db("select databaseparams || '|' || virtualIxnonorDir from tParams"))
                       .exitButton.PerformClick()
                   End With
-                  ' Issue 18: the reopened screen shows the saved options.
+                  ' The reopened screen shows the saved options.
                   Forms.topForm.go47()
                   With Forms.houseKeep2Form
                       Assert.Equal({1, 1}, {.myComputerCombo.SelectedIndex, .explorerCombo.SelectedIndex})

@@ -1,4 +1,4 @@
-''' <summary>Index > Candidate Keywords (mCandKeywordForm): jobs CK1-CK5.</summary>
+''' <summary>Index > Candidate Keywords (mCandKeywordForm).</summary>
 Public Class mCandKeywordFormTests
 
     Private Shared Function openCandidates() As mCandKeywordForm

@@ -1,4 +1,4 @@
-''' <summary>Maintain > Maintain Classifiers (mClassifierForm, jobs MC1-MC4).</summary>
+''' <summary>Maintain > Maintain Classifiers (mClassifierForm).</summary>
 Public Class mClassifierFormTests
 
     Private Shared Function open(ParamArray files() As String) As mClassifierForm

@@ -1,4 +1,4 @@
-''' <summary>Maintain > Maintain Classifier Values (mClassifierVForm, jobs MV1-MV4).</summary>
+''' <summary>Maintain > Maintain Classifier Values (mClassifierVForm).</summary>
 Public Class mClassifierVFormTests
 
     ''' <summary>Logs in (after indexing the files) with classifier 1 of the given type, and opens the screen.</summary>
@@ -135,7 +135,7 @@ Public Class mClassifierVFormTests
               End Sub)
     End Sub
 
-    ''' <summary>Issue 11: a multi-value list keeps its commas (",3," / ",0,"), so the classifier search still finds it.</summary>
+    ''' <summary>A multi-value list keeps its commas (",3," / ",0,"), so the classifier search still finds it.</summary>
     <Fact>
     Public Sub RemovedMultiValueKeepsListsSearchable()
         RunUI(Sub()

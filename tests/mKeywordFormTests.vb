@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-''' <summary>Index > Keywords (mKeywordForm): jobs K1-K5.</summary>
+''' <summary>Index > Keywords (mKeywordForm).</summary>
 Public Class mKeywordFormTests
 
     Private Shared Function openKeywords() As mKeywordForm

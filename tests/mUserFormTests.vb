@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-''' <summary>Maintain > Users (mUserForm): jobs U1-U5.</summary>
+''' <summary>Maintain > Users (mUserForm).</summary>
 Public Class mUserFormTests
 
     Private Sub openUsers()

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Search My Computer (issue 4): a folder tree made by the test, searched from the screen as a user
+''' Search My Computer: a folder tree made by the test, searched from the screen as a user
 ''' does; its target sets go through includeDForm (see IncludeDTests).
 ''' </summary>
 Public Class searchMyComputerFormTests

@@ -1,7 +1,7 @@
 Imports Ixnonor.Tests.SearchGenFormTests
 
 ''' <summary>
-''' Content/ID search (issue 6) over the library of SearchGenFormTests: ids, words in the file
+''' Content/ID search over the library of SearchGenFormTests: ids, words in the file
 ''' content, and Accept into the current selection.
 ''' </summary>
 Public Class searchPropFormTests

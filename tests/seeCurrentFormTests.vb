@@ -1,7 +1,7 @@
 Imports Ixnonor.Tests.SearchGenFormTests
 
 ''' <summary>
-''' View Searched Files (issue 5): the current selection after a search, Back to the search screen
+''' View Searched Files: the current selection after a search, Back to the search screen
 ''' that sent it, and the list jobs that must keep currentFiles and currentSelection parallel.
 ''' </summary>
 Public Class seeCurrentFormTests

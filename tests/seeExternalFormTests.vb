@@ -1,8 +1,8 @@
 Imports System.Reflection
 
 ''' <summary>
-''' View External Selection (seeExternalForm): jobs E1, E3-E6, E8, E9 (E2 in folderExternalFormTests,
-''' E7 in copyFileFormTests, Back in searchMyComputerFormTests).
+''' View External Selection (seeExternalForm); its retrieve and save are in
+''' folderExternalFormTests, its copy in copyFileFormTests, Back in searchMyComputerFormTests.
 ''' </summary>
 Public Class seeExternalFormTests
 

@@ -23,7 +23,7 @@ Public Class viewAbstractFormTests
                                                      v.exitButton.PerformClick()
                                                  End Sub
                   Forms.editTroubleForm.viewInValidButton.PerformClick()
-                  ' Issue 18: a multi-value classifier shows its values only, not "Not Classified" for its ends.
+                  ' A multi-value classifier shows its values only, not "Not Classified" for its ends.
                   Assert.Equal({"a.txt", "Category: ..........Others" & vbCrLf & "Dept: " & StrDup(14, ".") & "Finance" & vbNewLine & StrDup(20, ".") & "Legal" & vbCrLf, "a.txt" & vbCrLf & "zebra"}, shown)
                   Assert.False(Forms.viewAbstractForm.Visible)
               End Sub)
