@@ -300,7 +300,7 @@ Partial Public Class SearchwithinForm
         MsgBox(Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name & "::" & Err.Description)
     End Sub
 
-    Private Sub relateSearchButton_Click1(ByVal sender As Object, ByVal e As System.EventArgs) Handles relateSearchButton.Click
+    Private Sub relateSearchButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles relateSearchButton.Click
         Dim oleAdapter As New OleDb.OleDbDataAdapter
         Dim numberRemove As Integer
 

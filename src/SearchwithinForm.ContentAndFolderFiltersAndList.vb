@@ -3,7 +3,7 @@ Partial Public Class SearchwithinForm
     Inherits System.Windows.Forms.Form
 
     ' form SEARCH WITHIN CURRENT SELECTION
-    Private Sub contentButton_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles contentButton.Click
+    Private Sub contentButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles contentButton.Click
         ' On conentent in currently selected excel/pdf files
         ' turns current selection into selected records
         On Error GoTo 888
@@ -141,7 +141,7 @@ Partial Public Class SearchwithinForm
     End Sub
 
 
-    Private Sub removeFolderButton_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles removeFolderButton.Click
+    Private Sub removeFolderButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles removeFolderButton.Click
         'on remove from current selection the files of a certain folder
         Dim number As Integer
         Dim updateIxnonorClass As New OleDbDataAdapter
@@ -384,7 +384,7 @@ Partial Public Class SearchwithinForm
         Me.Close()
         topForm.go25()
     End Sub
-    Private Sub acceptExitButton_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles acceptExitButton.Click
+    Private Sub acceptExitButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles acceptExitButton.Click
         Me.Close()
         topForm.showMainMenuForm()
 

@@ -359,7 +359,7 @@ Partial Public Class editTroubleForm
         MsgBox("Number of files: " & validFilesT.Items.Count)
     End Sub
     '================================================================================================================
-    Private Sub viewValidButton_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles viewValidButton.Click
+    Private Sub viewValidButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles viewValidButton.Click
 
         viewAC(validFilesT)
     End Sub
@@ -391,7 +391,7 @@ Partial Public Class editTroubleForm
 
     End Sub
     '=================================================================================================================
-    Private Sub loadCurrentButton_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles loadCurrentButton.Click
+    Private Sub loadCurrentButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles loadCurrentButton.Click
         folderForm.setMode(1)
         folderForm.ShowDialog()
         folderForm.Close()

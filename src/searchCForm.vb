@@ -170,7 +170,7 @@ err1:
     End Sub
 
 
-    Private Sub searchButton_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles searchButton.Click
+    Private Sub searchButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles searchButton.Click
 
         Dim message As String = ""
         Dim i As Integer
