@@ -72,7 +72,7 @@ Public Class topForm
         currentForm = loginForm
     End Sub
     '*****************************
-    Public Sub goPreviousxxForm()
+    Public Sub goPreviousForm()
         'added 100819
         If previousForm.Name = seeCurrentForm.Name Then
             ' This acts only when the previous screen was seeCurrentForm; otherwise it does
