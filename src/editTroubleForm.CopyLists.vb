@@ -469,13 +469,13 @@ Partial Public Class editTroubleForm
             Dim dbtable As New OleDb.OleDbCommandBuilder(daComms)
             If dsComms.Tables("tIndex").Rows.Count > 0 And dsComms2.Tables("tIndex").Rows.Count > 0 Then
                 Dim daRow2 As DataRow = dsComms2.Tables("tIndex").Rows(0)
-                Dim magicnumber As Integer
+                Dim answer As Integer
                 If doc2.getFileFullName = doc.getFileFullName Then
-                    magicnumber = MsgBox("Souce and Target the same. Continue (Y/N)?", _
+                    answer = MsgBox("Souce and Target the same. Continue (Y/N)?", _
                     MsgBoxStyle.YesNo)
                     ' Answering No stops the whole run. Targets written in earlier passes stay
                     ' updated, and the removal and deselection steps below are skipped.
-                    If magicnumber = vbNo Then Exit Sub
+                    If answer = vbNo Then Exit Sub
                 End If
                 If abstractCheck.Checked Then
                     If abstractCombo.SelectedIndex = 0 Then
