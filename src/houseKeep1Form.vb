@@ -106,7 +106,7 @@ err_Renamed:
 
         myresult = MsgBox("Largest File ID:" & maxId & vbCrLf & "Number of Files to be renumbered (Starting from 1) = " & docCount, vbYesNo)
         ' MsgBox returns 7 (vbNo) when the user declines.
-        If myresult = 7 Then
+        If myresult = vbNo Then
             Exit Sub
         End If
         i = 1
@@ -477,7 +477,7 @@ err_Renamed:
             Exit Sub
         End If
         myIndex = MsgBox("Are you sure to irreversibly delete Index database: " & database.ToString & "? ", vbYesNo)
-        If myIndex = 7 Then
+        If myIndex = vbNo Then
             Exit Sub
         End If
         Dim targetDir As String = Application.StartupPath & "\database\" & database.getSubDirectory
@@ -489,7 +489,7 @@ err_Renamed:
         ' If the folder is already gone, the user may still remove the orphaned tDataBase entry.
         If Not IO.Directory.Exists(targetDir) Then
             myIndex = MsgBox("Path: " & targetDir & " does not exist. Do you want to proceed to delete database entry? ", vbYesNo)
-            If myIndex = 7 Then
+            If myIndex = vbNo Then
                 Exit Sub
             End If
         Else
@@ -539,7 +539,7 @@ err_Renamed:
         database = CType(database2Combo.Items(myIndex), ClassData.databaseClass)
         Dim tempDBID As Integer = database.getDatabaseId()
         myIndex = MsgBox("Are you sure to irreversibly reset Index database: " & database.ToString & "? ", vbYesNo)
-        If myIndex = 7 Then
+        If myIndex = vbNo Then
             Exit Sub
         End If
         ' A reset overwrites the selected database file and its log with the blank template
@@ -576,7 +576,7 @@ err_Renamed:
         End If
 
         Dim myIndex As Integer = MsgBox("Are you sure to irreversibly clear the current Index database? ", vbYesNo)
-        If myIndex = 7 Then
+        If myIndex = vbNo Then
             Exit Sub
         End If
         messageLabel.Visible = True

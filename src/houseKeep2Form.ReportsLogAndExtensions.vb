@@ -115,7 +115,7 @@ err:
         Dim reply As Integer
         reply = MsgBox("Are you are to clear all Logged event records?", vbYesNo)
         ' 7 is the value of vbNo.
-        If reply = 7 Then Exit Sub
+        If reply = vbNo Then Exit Sub
         ' The box is set to the same header text that is written to the log, so the display
         ' matches the cleared file.
         reportText.Text = "Ixnonor Log File:"

@@ -232,7 +232,7 @@ L0:
                                                     "The indices in this database are invalid.  Either continue to empty this database and change the Ixnonor File Directory under HouseKeeing2 " & vbCrLf & _
                                                     "Or exit to restore the directory. Exit? ", MsgBoxStyle.YesNo)
 
-                    If interest = 6 Then
+                    If interest = vbYes Then
                         Return
 
                     End If

@@ -616,7 +616,7 @@ errorHandler:
     Public Function checkCloseOK() As Boolean
         If listchanged Then
             Dim reply As Integer = MsgBox("Changes in Classifiers not yet saved. Proceed to exit? ", MsgBoxStyle.YesNo)
-            If reply = 7 Then Return False
+            If reply = vbNo Then Return False
         End If
         Return True
     End Function
