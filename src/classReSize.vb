@@ -274,10 +274,10 @@ error_handler:
             ofSize = originalSizes(targetIndex).subControls(subIndex).fontSize
         End If
         Dim fSize As Single
-        ' Sizes snap to fixed steps per zoom band instead of scaling. An 11 pt font at zoom 1.15
-        ' becomes 14.25 pt.
+        ' Sizes snap to fixed steps per zoom band instead of scaling; only below zoom 0.81 they are
+        ' scaled down. An 11 pt font at zoom 1.15 becomes 14.25 pt.
         If currentZoomSize < 0.81 Then
-            fSize = 0.85
+            fSize = ofSize * 0.85
         ElseIf currentZoomSize < 1.1 Then
             If ofSize < 10 Then
                 fSize = 9.75

@@ -138,18 +138,18 @@ Public Class editNamesForm
             Dim thisWatchTime As Double = dr("watchTime")
             Dim iWork As Integer = dr("logFlag")
             dr.Close()
-            ' logFlag=1 marks the update as locked. Answering No takes the lock anyway and
-            ' continues.
+            ' logFlag=1 marks the update as locked. The lock is taken before the moves are applied;
+            ' when it is already held, answering No takes it anyway and continues.
+            Dim response As Integer = vbNo
             If iWork = 1 Then
-                Dim response As Integer
                 response = MsgBox("The system is locked. It appears someone else in the network is doing update, try later. It is also possible that the system is locked because of interruption. Do you want to try later ?", MsgBoxStyle.YesNo)
-                If response = vbYes Then
-                    Exit Sub
-                Else
-                    Dim cm As New OleDb.OleDbCommand("update tDatabase set logFlag=1  where databaseId =1 ", cnTop)
-                    cm.ExecuteNonQuery()
-                    cm.Dispose()
-                End If
+            End If
+            If response = vbYes Then
+                Exit Sub
+            Else
+                Dim cm As New OleDb.OleDbCommand("update tDatabase set logFlag=1  where databaseId =1 ", cnTop)
+                cm.ExecuteNonQuery()
+                cm.Dispose()
             End If
             Dim result As String = updateWatchStrings(thisWatchTime)
 
@@ -518,7 +518,7 @@ Public Class editNamesForm
         message = "System update may be locked by another user. Try later." & vbNewLine & _
                   "This may also happen if you have clicked the 'Update Button' consecutively too close. Click OK then try again."
         MsgBox(Me.Name & ":" & System.Reflection.MethodInfo.GetCurrentMethod.Name & "::" & Err.Description & vbNewLine & message)
-        Exit Sub
+        GoTo 777
 
     End Sub
 

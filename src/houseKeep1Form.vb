@@ -214,9 +214,9 @@ err_Renamed:
         messageLabel.Visible = True
         messageLabel.Text = "Checking ... "
         Application.DoEvents()
-        ' The self-join returns one row for each pair of tIndex rows that share a fileFullName. A
-        ' name appearing twice therefore comes back once under each of its docIds.
-        Dim sqlcmd As String = "select t1.docId, t1.fileFullName from tIndex t1, tIndex t2 " & _
+        ' The self-join returns one row for each pair of tIndex rows that share a fileFullName;
+        ' distinct keeps one row per docId, so a name comes back once under each of its docIds.
+        Dim sqlcmd As String = "select distinct t1.docId, t1.fileFullName from tIndex t1, tIndex t2 " & _
         "where t1.fileFullName=t2.fileFullname and t1.docId <> t2.docid"
         selectCmd.SelectCommand = New OleDb.OleDbCommand(sqlcmd, con)
 

@@ -744,7 +744,7 @@ Module Module1
             dirN = members(1) & "\"   'directory created
             If withInScope(dirN, db) Then
                 Dim dirN1 As String
-                dirN1 = Replace(dirN, ixnonorFilesDir, "", 1, 1, CompareMethod.Text)
+                dirN1 = Replace(dirN, db.getIxnonorFilesDir(), "", 1, 1, CompareMethod.Text)
                 daIndex.SelectCommand = pathQuery("select * from tindex where fileFullName like ? ", dirN1 & "%", cnfix)
                 Dim dsIndex As New DataSet
                 daIndex.Fill(dsIndex, "tIndex")
@@ -761,7 +761,7 @@ Module Module1
         ElseIf UCase(Trim(members(0))) = "DIR-DELETED" Then
             dirDeleted = members(1) & "\"     'deleted dir.
             Dim dirDeleted1 As String
-            dirDeleted1 = Replace(dirDeleted, ixnonorFilesDir, "", 1, 1, CompareMethod.Text)
+            dirDeleted1 = Replace(dirDeleted, db.getIxnonorFilesDir(), "", 1, 1, CompareMethod.Text)
 
             If withInScope(dirDeleted, db) Then
                 daIndex.SelectCommand = pathQuery("select * from tindex where fileFullName like ? ", dirDeleted1 & "%", cnfix)
@@ -1589,34 +1589,34 @@ Module Module1
         Dim keyS As String = ""
         Dim finished As Boolean = False
         Dim firstLoop As Boolean = True
-        Dim extension As String = Mid(fileName, InStrRev(fileName, "."))
+        Dim extension As String = System.IO.Path.GetExtension(fileName)
         While Not finished
             Dim rkey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Classes\" & extension & "\PersistentHandler")
             Dim persistentHandler As String
-            ' The ProgID and CLSID route runs only when the PersistentHandler key exists but has
-            ' no default value. A missing key goes straight to the content-type fallback.
+            ' Without a handler on the extension, the ProgID and CLSID route is tried; where that
+            ' route breaks off, the content-type fallback follows.
             If Not rkey Is Nothing Then
                 persistentHandler = rkey.GetValue(keyS)
                 If Len(Trim(persistentHandler)) > 0 Then
                     GoTo 666
                 End If
-                rkey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Classes\" & extension)
-                If rkey Is Nothing Then
-                    GoTo 555
-                End If
-                Dim progID As String = rkey.GetValue(keyS)
-                rkey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Classes\" & progID & "\CLSID")
-                If rkey Is Nothing Then
-                    GoTo 555
-                End If
-                Dim CLSID As String = rkey.GetValue(keyS)
-                rkey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Classes\CLSID\" & CLSID & "\PersistentHandler")
-                If rkey Is Nothing Then
-                    GoTo 555
-                End If
-                persistentHandler = rkey.GetValue(keyS)
-                GoTo 666
             End If
+            rkey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Classes\" & extension)
+            If rkey Is Nothing Then
+                GoTo 555
+            End If
+            Dim progID As String = rkey.GetValue(keyS)
+            rkey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Classes\" & progID & "\CLSID")
+            If rkey Is Nothing Then
+                GoTo 555
+            End If
+            Dim CLSID As String = rkey.GetValue(keyS)
+            rkey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Classes\CLSID\" & CLSID & "\PersistentHandler")
+            If rkey Is Nothing Then
+                GoTo 555
+            End If
+            persistentHandler = rkey.GetValue(keyS)
+            GoTo 666
 555:
             ' Fallback, tried once: the method reads the extension's Content Type, takes that
             ' type's preferred extension from the MIME database, and loops again with it.

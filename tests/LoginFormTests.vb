@@ -235,14 +235,19 @@ Public Class LoginFormTests
               End Sub)
     End Sub
 
-    ''' <summary>Logged in to a database with its own folder, the default folder is watched too.</summary>
+    ''' <summary>
+    ''' Logged in to a database with its own folder, the default folder is watched too, and its
+    ''' folder moves, deletions and creations are applied to the default database's index.
+    ''' </summary>
     <Fact>
     Public Sub DefaultFolderIsWatchedFromADatabaseWithItsOwnFolder()
         RunUI(Sub()
                   AddFile("a/one.txt", "x")
+                  AddFile("c/two.txt", "y")
                   StartProgram()
                   Login("IXNONOR", "ixnonor")
                   UpdateIxnonor()
+                  Dim production As String = ixnonorFilesDir, id As String = Db("select docId from tIndex where fileName = 'one.txt'")
                   Dim own As String = IO.Path.Combine(Home, "database", "Own")
                   IO.Directory.CreateDirectory(IO.Path.Combine(own, "files"))
                   IO.File.Copy(IO.Path.Combine(Home, "database/blankIxnonor/ixnonor.accdb"), IO.Path.Combine(own, "ixnonor.accdb"))
@@ -254,7 +259,13 @@ Public Class LoginFormTests
                   IO.Directory.Move(IO.Path.Combine(Home, "IxnonorFiles/a"), IO.Path.Combine(Home, "IxnonorFiles/b"))
                   WaitFor(Function() watchString.Contains("Dir-Renamed"))
                   UpdateIxnonor()
-                  Assert.Equal("1|b\one.txt", Db("select docId, fileFullName from tIndex"))
+                  Assert.Equal(id & "|b\one.txt", Db("select docId, fileFullName from tIndex where fileName = 'one.txt'"))
+                  Db("update tIndex set suppress = 1 where fileName = 'two.txt'")
+                  Dim t As Double = datetimeObject.convertDateTime(Now.Year, Now.Month, Now.Day, Now.Hour, Now.Minute, Now.Second)
+                  watchString = "Dir-Deleted " & ChrW(30) & production & "b" & ChrW(30) & "b" & ChrW(30) & (t + 1) & "|" &
+                                "Dir-Created " & ChrW(30) & production & "c" & ChrW(30) & "c" & ChrW(30) & (t + 2) & "|"
+                  UpdateIxnonor()
+                  Assert.Equal("b\one.txt|1,c\two.txt|0", Db("select group_concat(fileFullName || '|' || suppress) from (select * from tIndex order by fileName)"))
               End Sub)
     End Sub
 

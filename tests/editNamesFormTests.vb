@@ -137,6 +137,32 @@ Public Class editNamesFormTests
               End Sub)
     End Sub
 
+    ''' <summary>An unlocked update takes the lock while it applies the moves, then frees it.</summary>
+    <Fact>
+    Public Sub MovesAreAppliedUnderTheLock()
+        RunUI(Sub()
+                  StartProgram()
+                  Login("IXNONOR", "ixnonor")
+                  Forms.topForm.go31()
+                  Dim t As String = datetimeObject.convertDateTime(Now.Year, Now.Month, Now.Day, Now.Hour, Now.Minute, Now.Second)
+                  For i As Integer = 1 To 500
+                      watchString &= Watched(t, "File-Created", "f" & i & ".txt")
+                  Next
+                  Dim locked As Boolean = False, done As Boolean = False
+                  Dim poll As New Threading.Thread(Sub()
+                                                       While Not done And Not locked
+                                                           locked = TopDb("select logFlag from tDatabase where databaseId = 1") = "1"
+                                                       End While
+                                                   End Sub)
+                  poll.Start()
+                  Forms.editNamesForm.updateIxnonorButton.PerformClick()
+                  done = True
+                  poll.Join()
+                  Assert.True(locked)
+                  Assert.Equal("0", TopDb("select logFlag from tDatabase where databaseId = 1"))
+              End Sub)
+    End Sub
+
     <Fact>
     Public Sub InvalidNamesAreRemovedAndTheirIdsReused()
         RunUI(Sub()
@@ -161,7 +187,7 @@ Public Class editNamesFormTests
     End Sub
 
     <Fact>
-    Public Sub CancelStopsTheUpdateAndLeavesScreenAndMenuUsable()
+    Public Sub CancelOrAnErrorStopsTheUpdateAndLeavesScreenAndMenuUsable()
         RunUI(Sub()
                   AddFile("a.txt", "zebra")
                   StartProgram()
@@ -182,6 +208,12 @@ Public Class editNamesFormTests
                   Assert.Equal({"Update discontinued.", "Update discontinued Or Evaluation Copy. Max record:100"}, Messages.Skip(Messages.Count - 3).Take(2))
                   ' The folder in hand is finished; the next one is not started.
                   Assert.Equal("a.txt" & vbLf & "b.txt", Db("select fileFullName from tIndex order by fileFullName"))
+                  ' A database error after the buttons are off: the working table is gone.
+                  Db("drop table tWorking")
+                  f.updateIxnonorButton.PerformClick()
+                  Assert.Contains("no such table: tWorking", Messages.Last())
+                  Assert.True(f.updateIxnonorButton.Enabled And f.explorerButton.Enabled And f.ExitButton.Enabled And Not f.cancelSearchButton.Enabled)
+                  Assert.True(Forms.topForm.indexDocsToolStripMenuItem.Enabled And Forms.topForm.HomeToolStripMenuItem.Enabled)
               End Sub)
     End Sub
 

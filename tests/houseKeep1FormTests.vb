@@ -50,12 +50,13 @@ Public Class houseKeep1FormTests
     Public Sub IntegrityCheckDeletesOnlyExactDuplicateNames()
         RunUI(Sub()
                   ' The check reads the names in index order, where the longer "É.docx" comes before "é.doc"
-                  ' (other names, one letter case apart, that a prefix match took for the same).
-                  Db("insert into tIndex (docId, fileFullName, fileName) values (1, 'É.docx', 'É.docx'), (2, 'É.docx', 'É.docx'), (3, 'é.doc', 'é.doc'), (4, 'é.doc', 'é.doc'); " &
-                     "insert into tKeywords (keywordId, keyword, docIds) values (1, 'alpha', ',1,2,3,4,')")
+                  ' (other names, one letter case apart, that a prefix match took for the same); one of
+                  ' three copies is kept.
+                  Db("insert into tIndex (docId, fileFullName, fileName) values (1, 'É.docx', 'É.docx'), (2, 'É.docx', 'É.docx'), (3, 'é.doc', 'é.doc'), (4, 'é.doc', 'é.doc'), (5, 'É.docx', 'É.docx'); " &
+                     "insert into tKeywords (keywordId, keyword, docIds) values (1, 'alpha', ',1,2,3,4,5,')")
                   openHouseKeep1()
                   Forms.houseKeep1Form.healthCheckButton.PerformClick()
-                  Assert.Equal("System Integrity check finished. Number of errors detected and fixed = 2", Messages.Last())
+                  Assert.Equal("System Integrity check finished. Number of errors detected and fixed = 3", Messages.Last())
                   Assert.Equal("1|É.docx,3|é.doc", Db("select group_concat(docId || '|' || fileFullName) from (select * from tIndex order by docId)"))
                   Assert.Equal(",1,3,", Db("select docIds from tKeywords where keywordId = 1"))
                   Forms.houseKeep1Form.healthCheckButton.PerformClick()
